@@ -1,14 +1,14 @@
-Imports NorleNix.Show
+Imports SmartGen.Show
 Public Class Frm_Frequency
     Private Sub Frm_Frequency_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
         ' The shared flag decides the direction, so this either loads the list into the page or
         ' stores the page into the list. It runs whether the form is being enabled or disabled.
-        If NorleNix.Common.ReadValueFlag Then ReadValue() Else WriteValue()
+        If SmartGen.Common.ReadValueFlag Then ReadValue() Else WriteValue()
     End Sub
 
     Private Sub Frm_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True Then
-            If NorleNix.Common.ReadValueFlag Then ReadValue() Else WriteValue()
+            If SmartGen.Common.ReadValueFlag Then ReadValue() Else WriteValue()
         End If
     End Sub
 
@@ -62,7 +62,7 @@ Public Class Frm_Frequency
     Sub Linguister()
 
         ' InitValue(1) = 0 selects Chinese, and any other value selects English.
-        If NorleNix.Common.InitValue(1) = 0 Then
+        If SmartGen.Common.InitValue(1) = 0 Then
             GroupBox2.Text = "频率"                                    '频率
             EditConfig_1.CName = "额定频率"             '额定频率
             CheckBox1.Text = "过频保护"                                         '过频率保护

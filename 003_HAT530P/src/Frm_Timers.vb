@@ -8,7 +8,7 @@ Public Class Frm_Timers
     ''' back into it.
     ''' </summary>
     Private Sub Frm_Timers520_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.EnabledChanged
-        If NorleNix.Common.ReadValueFlag Then
+        If SmartGen.Common.ReadValueFlag Then
             ReadValue()
         Else
             WriteValue()
@@ -19,7 +19,7 @@ Public Class Frm_Timers
     ''' </summary>
     Private Sub Frm_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         If Me.Visible Then
-            If NorleNix.Common.ReadValueFlag Then
+            If SmartGen.Common.ReadValueFlag Then
                 ReadValue()
             Else
                 WriteValue()
@@ -35,7 +35,7 @@ Public Class Frm_Timers
     Private Sub Frm_Timers520_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' For this model the last two rows are hidden and the group box shrinks by two row
         ' heights.
-        If NorleNix.Common.InitValue(0) = "HAT520N" Then
+        If SmartGen.Common.InitValue(0) = "HAT520N" Then
             EditConfig_7.Visible = False
             EditConfig_8.Visible = False
             GroupBox1.Height -= EditConfig_7.Height * 2
@@ -147,7 +147,7 @@ Public Class Frm_Timers
 #Region "语言转换"
 
     Private Sub Linguister()
-        If NorleNix.Common.InitValue(1) = 0 Then
+        If SmartGen.Common.InitValue(1) = 0 Then
             Me.GroupBox1.Text = "定时器"
             EditConfig_1.CName = "一路电压异常延时"
             EditConfig_2.CName = "二路电压异常延时"

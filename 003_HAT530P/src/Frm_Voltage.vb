@@ -1,4 +1,4 @@
-Imports NorleNix
+Imports SmartGen
 Public Class Frm_Voltage
     ''' <summary>
     ''' ReadValueFlag decides the direction: when set, the page reloads from the shared

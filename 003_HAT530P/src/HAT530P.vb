@@ -1,6 +1,6 @@
 Imports System.Xml
 Imports System.IO
-Imports NorleNix
+Imports SmartGen
 Public Class HAT530P
     Inherits Common
 

@@ -1,4 +1,4 @@
-Imports NorleNix
+Imports SmartGen
 
 ''' <summary>
 ''' Calibration screen. Each tick copies the live readings and current factors. Each Set button

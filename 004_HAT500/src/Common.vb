@@ -2,7 +2,7 @@ Imports System.IO.Ports
 Imports System.Xml
 Imports System.Runtime.InteropServices
 Imports Microsoft.Win32
-Imports NorleNix.Common
+Imports SmartGen.Common
 
 Module Common
     Public WithEvents Tmr_Rxd As New Timer ''定一个定时器用于接收超时
@@ -13,7 +13,7 @@ Module Common
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function OpenCom(Optional ByVal debug As String = "") As Boolean
-        NorleNix.Common.debugPrint("OpenCom() " & debug & "@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
+        SmartGen.Common.debugPrint("OpenCom() " & debug & "@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
         On Error GoTo Err:
 
         ' "USB" in InitValue(2) selects the HID path and closes any open serial port. Any other
@@ -95,7 +95,7 @@ Err:
 
         If ContrMonitorName = "HAT560N" Then
 
-            NorleNix.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "#####################读取560配置开始")
+            SmartGen.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "#####################读取560配置开始")
 
             If showBar = True Then
                 If NowWrite Then
@@ -118,7 +118,7 @@ Err:
                 End If
                 
                 HAT560DataNum = 8
-                NorleNix.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "560版本号是：" & HAT560Version)
+                SmartGen.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "560版本号是：" & HAT560Version)
 
                 ' Version and ControllType decide how many registers the second block has: 8, 7,
                 ' or 3.
@@ -143,7 +143,7 @@ Err:
 
         Else
 
-            NorleNix.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "####################读取520、530配置开始")
+            SmartGen.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "####################读取520、530配置开始")
 
             If showBar = True Then
                 If NowWrite Then
@@ -245,13 +245,13 @@ Err:
     ByVal StartAddr As UInt16, ByVal DataLeng As UInt16, _
     Optional ByVal ByteNum As UInt16 = 0) As Boolean
 
-        NorleNix.Common.debugPrint("#############")
+        SmartGen.Common.debugPrint("#############")
         Dim Byt_S() As Byte, PacketLength As UInt16, DatLen As UInt16
         Dim i As UInt16, Success As Boolean
         Dim ComRetry As Byte, StartD As UInt16
         Dim myStartTimer As Long
 
-        NorleNix.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWriteData波特率" & COM.BaudRate & "   停止位" & CInt(COM.StopBits) & "   校验位" & CInt(COM.Parity) & "   功能码" & FunNum & "   起始地址" & vbTab & CUInt(StartAddr) & "长度" & CUInt(DataLeng))
+        SmartGen.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWriteData波特率" & COM.BaudRate & "   停止位" & CInt(COM.StopBits) & "   校验位" & CInt(COM.Parity) & "   功能码" & FunNum & "   起始地址" & vbTab & CUInt(StartAddr) & "长度" & CUInt(DataLeng))
 
         Dim ComDataBegin As UInt16 = 0
         Dim Num_TemOne As UInt16 'modbus一帧数据中，除了数据内容外的数量，从第2个字节（地址之后）到倒数第3字节，
@@ -352,7 +352,7 @@ L3:
         Byt_S(7) = CRCH
 
         'modbus协议中发送帧
-        NorleNix.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWriteData" & IIf(USB_Com, "USB", "COM") & "发送数据" & vbTab & ByteArray2HexString(Byt_S))
+        SmartGen.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWriteData" & IIf(USB_Com, "USB", "COM") & "发送数据" & vbTab & ByteArray2HexString(Byt_S))
 
         If USB_Com Then
             If USB_HID.WriteReport(Byt_S) = 0 Then '.ControlTransfer发送数据
@@ -431,7 +431,7 @@ L3:
             End If
         End If
 
-        NorleNix.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWriteData收到数据" & vbTab & ByteArray2HexString(Byt_S))
+        SmartGen.Common.debugPrint(Format(Now(), "yyyy-MM-dd HH:mm:ss.fff").ToString & "ReadWriteData收到数据" & vbTab & ByteArray2HexString(Byt_S))
 
 
         CRCH = 255
@@ -1494,19 +1494,19 @@ EndErr:
 
         ' The port takes the saved baud rate, parity and stop bits before the identify request, so
         ' a toggled stop-bit setting takes effect on the next call.
-        If NorleNix.Common.COM.BaudRate <> _BaudRate Then
-            NorleNix.Common.COM.BaudRate = _BaudRate
-            NorleNix.Common.debugPrint("切换了_BaudRate @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
+        If SmartGen.Common.COM.BaudRate <> _BaudRate Then
+            SmartGen.Common.COM.BaudRate = _BaudRate
+            SmartGen.Common.debugPrint("切换了_BaudRate @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
         End If
 
-        If NorleNix.Common.COM.Parity <> _Parity Then
-            NorleNix.Common.COM.Parity = _Parity
-            NorleNix.Common.debugPrint("切换了_Parity @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
+        If SmartGen.Common.COM.Parity <> _Parity Then
+            SmartGen.Common.COM.Parity = _Parity
+            SmartGen.Common.debugPrint("切换了_Parity @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
         End If
 
-        If NorleNix.Common.COM.StopBits <> _StopBits Then
-            NorleNix.Common.COM.StopBits = _StopBits
-            NorleNix.Common.debugPrint("切换了_StopBits @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
+        If SmartGen.Common.COM.StopBits <> _StopBits Then
+            SmartGen.Common.COM.StopBits = _StopBits
+            SmartGen.Common.debugPrint("切换了_StopBits @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
         End If
 
         If ReadWriteData(ModAddr, 11, 0, 6) = False Then
@@ -1561,7 +1561,7 @@ EndErr:
 
                 If ContrMonitorName = "HAT552" Or ContrMonitorName = "HAT553" Or ContrMonitorName = "HAT553LT" Then
                     If Not ReadWriteData(ModAddr, 3, 9900, 20) Then
-                        NorleNix.Common.debugPrint("553线程读取型号出错")
+                        SmartGen.Common.debugPrint("553线程读取型号出错")
                     Else
                         ' Only this path sets Getinfo, so other models return False even when
                         ' ContrMonitorName was identified.

@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 Imports System.IO
-Imports NorleNix
-Imports NorleNix.Common
+Imports SmartGen
+Imports SmartGen.Common
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-Imports NorleNix.Common
+Imports SmartGen.Common
 
 Public Class Frm_ACVolt
 

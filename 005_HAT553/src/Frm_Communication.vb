@@ -2,8 +2,8 @@ Imports HAT553.Common_553
 Imports HAT553.ParaSet_553
 Imports HAT553.Define_553
 Imports HAT553.Mod_Enum_553
-Imports NorleNix
-Imports NorleNix.Common
+Imports SmartGen
+Imports SmartGen.Common
 Public Class Frm_Communication
 
     Private Sub Frm_DateTime_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

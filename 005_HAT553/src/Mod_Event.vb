@@ -58,7 +58,7 @@ Module Mod_Event
         Dim i, numofRec, addr, index, quantity As Short
         ' Function code 3 reads holding registers. The first two at EventAddr are the record count
         ' and index.
-        If Not ReadWriteData(NorleNix.Common.ModAddr, 3, EventAddr, 2, 0, -1, 100) Then Return False
+        If Not ReadWriteData(SmartGen.Common.ModAddr, 3, EventAddr, 2, 0, -1, 100) Then Return False
         numofRec = InData(0)
         index = InData(1)
         If numofRec = 0 Then
@@ -71,7 +71,7 @@ Module Mod_Event
         quantity = 13
         ' All records are read in one request of 13 registers each, so 10 records need 130
         ' registers.
-        If Not ReadWriteData(NorleNix.Common.ModAddr, 3, EventAddr + 2, quantity * numofRec, 0, 10, 90) Then Return False
+        If Not ReadWriteData(SmartGen.Common.ModAddr, 3, EventAddr + 2, quantity * numofRec, 0, 10, 90) Then Return False
         i = 0
         addr = 0
         Do While (addr <= numofRec * quantity - 1)

@@ -1,13 +1,13 @@
 Imports System.Threading
 Imports System.IO.Ports
-Imports NorleNix
-Imports NorleNix.My.Resources
-Imports NorleNix.SharedFun
-Imports NorleNix.Common
+Imports SmartGen
+Imports SmartGen.My.Resources
+Imports SmartGen.SharedFun
+Imports SmartGen.Common
 
 
-Imports NorleNix.Modbus
-Imports NorleNix.Public_Define
+Imports SmartGen.Modbus
+Imports SmartGen.Public_Define
 Module WorkMain_553
 
     ''' <summary>

@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports System.Windows.Forms
 Imports System.IO.Ports
-Imports NorleNix
+Imports SmartGen
 Module Define
 
     ''' <summary>

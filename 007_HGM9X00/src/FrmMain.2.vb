@@ -454,7 +454,7 @@ Partial Public Class FrmMain
                     Me.ToolStripTextBox4.Visible = True
                     Me.ToolStripLabel4.Text = IIf(Define.InitValue(1) = 1, "Config File:", "配置文件：")
                     Me.ToolStripLabel4.Visible = True
-                    Me.Text = NorleNix.Common.ContrConfigName + "  V" + Application.ProductVersion
+                    Me.Text = SmartGen.Common.ContrConfigName + "  V" + Application.ProductVersion
                 Catch ex As Exception
                     MsgBox(Info(ParaSet.info_Text.文件类型错误), MsgBoxStyle.Exclamation, Info(ParaSet.info_Text.提示))
                     Exit Sub

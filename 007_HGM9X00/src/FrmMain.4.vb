@@ -1,5 +1,5 @@
-Imports NorleNix.MODBUS
-Imports NorleNix
+Imports SmartGen.MODBUS
+Imports SmartGen
 
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
@@ -115,8 +115,8 @@ Partial Public Class FrmMain
         ' InitValue must be loaded first, because the model, language and port below are all read
         ' from it.
         ReadInitValue()
-        NorleNix.Common.COM = COM
-        NorleNix.Common.FrmSelectCurve = New NorleNix.frm_SelectCurve
+        SmartGen.Common.COM = COM
+        SmartGen.Common.FrmSelectCurve = New SmartGen.frm_SelectCurve
         Dim A As Integer = 0
         ' The list offers the same 1–254 range that TextChanged enforces.
         For A = 1 To 254
@@ -124,9 +124,9 @@ Partial Public Class FrmMain
             ToolStripTextBox3.Items.Add(A)
             ToolStripTextBox3.EndUpdate()
         Next
-        NorleNix.Common.Frm_MDI = Me
-        NorleNix.Common.TopLable = Label1
-        NorleNix.Common.ProgressBar = ToolStripProgressBar1
+        SmartGen.Common.Frm_MDI = Me
+        SmartGen.Common.TopLable = Label1
+        SmartGen.Common.ProgressBar = ToolStripProgressBar1
         打开dat文件ToolStripMenuItem.Visible = False
         系统工具TToolStripMenuItem.Visible = False
         打印PToolStripMenuItem.Visible = False
@@ -175,12 +175,12 @@ Partial Public Class FrmMain
             Me.IpAddr1.Left = 400
         End If
         Me.IpAddr1.Top = 26
-        NorleNix.Common.warnFrm = New NorleNix.Frm_DownLoadPic
+        SmartGen.Common.warnFrm = New SmartGen.Frm_DownLoadPic
     End Sub
 
     Private Sub ToolStripTextBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripTextBox3.SelectedIndexChanged
         ModAddr = CByte(ToolStripTextBox3.Text)
-        NorleNix.Common.ModAddr = ModAddr
+        SmartGen.Common.ModAddr = ModAddr
     End Sub
 
     Private Sub ToolStripTextBox3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripTextBox3.TextChanged
@@ -188,7 +188,7 @@ Partial Public Class FrmMain
         ' "255" and "abc" all give 1, while "12abc" gives 12.
         ModAddr = CByte(IIf(Val(ToolStripTextBox3.Text) > 254 Or Val(ToolStripTextBox3.Text) < 1, 1, Val(ToolStripTextBox3.Text)))
         If ToolStripTextBox3.Text <> Str(ModAddr) Then ToolStripTextBox3.Text = ModAddr
-        NorleNix.Common.ModAddr = ModAddr
+        SmartGen.Common.ModAddr = ModAddr
     End Sub
 
     ''' <summary>
@@ -223,7 +223,7 @@ Partial Public Class FrmMain
                 End If
             End If
             ' For anything other than USB, the link is opened straight after the port is chosen.
-            If NorleNix.Common.ComStyle <> NorleNix.Common._ComType.USB Then
+            If SmartGen.Common.ComStyle <> SmartGen.Common._ComType.USB Then
                 OpenCom()
             End If
         End If
@@ -280,17 +280,17 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub TmrMain_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TmrMain.Tick
         Try
-            If NorleNix.Common.warnFrmShow Then Exit Sub
+            If SmartGen.Common.warnFrmShow Then Exit Sub
             TmrMain.Stop()
-            If NorleNix.Common.Com_Refresh Then
-                NorleNix.Common.Com_Refresh = False
+            If SmartGen.Common.Com_Refresh Then
+                SmartGen.Common.Com_Refresh = False
                 OpenCom()
             End If
             ' After a comms error, or when the name is requested, the module info is read on every
             ' tick. Otherwise it is re-read once sumCount passes comNum, which is once every 12
             ' ticks while monitoring or every 82 otherwise. At a 50 ms interval that is 0.6 s or
             ' 4.1 s.
-            If NorleNix.Common.ComData_Err = True Or NorleNix.Common.ReadContrName Then '通讯出错，读设备名
+            If SmartGen.Common.ComData_Err = True Or SmartGen.Common.ReadContrName Then '通讯出错，读设备名
                 If ReadMoudleInfo() Then
                     OtherContr = True
                 Else
@@ -298,7 +298,7 @@ Partial Public Class FrmMain
                 End If
             Else
                 Dim comNum As Integer
-                If NorleNix.Common.ComCmd.ReadMonitorData = True Then
+                If SmartGen.Common.ComCmd.ReadMonitorData = True Then
                     comNum = 10
                 Else
                     comNum = 80
@@ -324,7 +324,7 @@ Partial Public Class FrmMain
                     ' When the connected model differs from the configured one, a separate monitor
                     ' object runs the cycle. It is rebuilt whenever the connected model name
                     ' changes. Otherwise the configuration object runs the cycle.
-                    If NorleNix.Common.ContrConfigName <> CurrentMonitorModuleName Then
+                    If SmartGen.Common.ContrConfigName <> CurrentMonitorModuleName Then
                         If CurrentMonitorContr.ContrMonitorName <> CurrentMonitorModuleName Then
                             SetContrClass(CurrentMonitorContr, False)
                         End If
@@ -333,7 +333,7 @@ Partial Public Class FrmMain
                         CurrentContr.Main_Cycle()
                     End If
                 End If
-                If NorleNix.Common.ComData_Err = False Then '通讯正常 
+                If SmartGen.Common.ComData_Err = False Then '通讯正常 
                     ToolStripStatusLabel2.Image = My.Resources.通讯正常
                     ToolStripStatusLabel2.Text = Common.Info(ParaSet.info_Text.已连接) & " - " & CurrentMonitorModuleName
 
@@ -412,15 +412,15 @@ Partial Public Class FrmMain
                 Case "HGM8140", "HGM8140M", "HGM8140D"
                     ' These shared references are set again before the controller object is
                     ' created, as in FrmMain_Load.
-                    NorleNix.Common.Frm_MDI = Me
-                    NorleNix.Common.TopLable = Label1
-                    NorleNix.Common.ProgressBar = ToolStripProgressBar1
+                    SmartGen.Common.Frm_MDI = Me
+                    SmartGen.Common.TopLable = Label1
+                    SmartGen.Common.ProgressBar = ToolStripProgressBar1
                     CurrentContr = New HGM8140S.HGM6100N(InitValue(0), True)
                     CurrentContr.LoadTree(TreeView1)
                 Case "HGM8140Z", "HGM8140ZM", "HGM8140ZD"
-                    NorleNix.Common.Frm_MDI = Me
-                    NorleNix.Common.TopLable = Label1
-                    NorleNix.Common.ProgressBar = ToolStripProgressBar1
+                    SmartGen.Common.Frm_MDI = Me
+                    SmartGen.Common.TopLable = Label1
+                    SmartGen.Common.ProgressBar = ToolStripProgressBar1
                     CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
                     CurrentContr.LoadTree(TreeView1)
                 Case Else
@@ -431,7 +431,7 @@ Partial Public Class FrmMain
             Me.Text = InitValue(0) & "  V" & Application.ProductVersion
         End If
         ' Only the read request is flagged here. The progress bar starts at 10.
-        NorleNix.Common.ComCmd.RConfig = True
+        SmartGen.Common.ComCmd.RConfig = True
         ToolStripProgressBar1.Visible = True
         ToolStripProgressBar1.Value = 10
     End Sub
@@ -480,11 +480,11 @@ Partial Public Class FrmMain
                 WorkNum = 6
             Case "HGM8140", "HGM8140M", "HGM8140D"
                 If tempWarnfr.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    NorleNix.Common.ComCmd.WConfig = True
+                    SmartGen.Common.ComCmd.WConfig = True
                 End If
             Case "HGM8140Z", "HGM8140ZM", "HGM8140ZD"
                 If tempWarnfr.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    NorleNix.Common.ComCmd.WConfig = True
+                    SmartGen.Common.ComCmd.WConfig = True
                 End If
             Case Else
                 If InitValue(0) <> CurrentMonitorModuleName Then
@@ -493,7 +493,7 @@ Partial Public Class FrmMain
                     Exit Sub
                 End If
                 If tempWarnfr.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    NorleNix.Common.ComCmd.WConfig = True
+                    SmartGen.Common.ComCmd.WConfig = True
                 End If
         End Select
     End Sub

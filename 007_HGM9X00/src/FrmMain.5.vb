@@ -16,10 +16,10 @@ Partial Public Class FrmMain
         繁体中文ToolStripMenuItem1.Checked = False
 
         ' Read before the language change so the module selection can be restored at the end.
-        ModuleNum = NorleNix.Common.ModAddr
+        ModuleNum = SmartGen.Common.ModAddr
         ' The address-field check below reads this flag, and 0 places the field at 360.
         InitValue(1) = 0
-        NorleNix.Common.Language = NorleNix.Common._Language.Zh_Cn
+        SmartGen.Common.Language = SmartGen.Common._Language.Zh_Cn
 
 
         ' The cases differ only in the title text, and an unlisted model takes the HGM8140 title.
@@ -91,8 +91,8 @@ Partial Public Class FrmMain
 
             InitValue(1) = 1
 
-            ModuleNum = NorleNix.Common.ModAddr
-            NorleNix.Common.Language = NorleNix.Common._Language.En
+            ModuleNum = SmartGen.Common.ModAddr
+            SmartGen.Common.Language = SmartGen.Common._Language.En
             Select Case InitValue(0)
                 Case "HGM8140"
                     changeLanguage("en-US", Me)

@@ -1,8 +1,8 @@
-Imports NorleNix.Com
+Imports SmartGen.Com
 Imports System.Drawing.Printing
 Imports System.IO
-Imports NorleNix
-Imports NorleNix.Common
+Imports SmartGen
+Imports SmartGen.Common
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
@@ -293,7 +293,7 @@ Partial Public Class FrmMain
                     ToolStripTextBox4.Text = ""
                     ToolStripTextBox4.Visible = False '添加子项目零件型号选择
                     ToolStripLabel4.Visible = False
-                    NorleNix.Common.fr.Close()
+                    SmartGen.Common.fr.Close()
                     ' HGM8140 models get a new controller object that builds its own tree, instead
                     ' of the HGM9000 setup above.
                     CurrentContr = New HGM8140S.HGM6100N(InitValue(0), True)
@@ -302,7 +302,7 @@ Partial Public Class FrmMain
                     ToolStripTextBox4.Text = ""
                     ToolStripTextBox4.Visible = False '添加子项目零件型号选择
                     ToolStripLabel4.Visible = False
-                    NorleNix.Common.fr.Close()
+                    SmartGen.Common.fr.Close()
                     CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
                     CurrentContr.LoadTree(Me.TreeView1)
             End Select

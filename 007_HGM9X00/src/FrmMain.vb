@@ -1,6 +1,6 @@
 Imports System
 Imports System.IO
-Imports NorleNix.My
+Imports SmartGen.My
 Imports System.Threading
 Imports System.Drawing.Printing
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
@@ -108,7 +108,7 @@ Partial Public Class FrmMain
     ''' Field initializers run inside New before InitializeComponent. This warning form is therefore
     ''' built before any control on the main form exists.
     ''' </summary>
-    Dim tempWarnfr As New NorleNix.FrmWarning
+    Dim tempWarnfr As New SmartGen.FrmWarning
     Dim sumCount As Integer 'for progressBar display status
     ''' <summary>
     ''' With no As clause, the type of this field depends on Option Infer. When inference is off it

@@ -2,7 +2,7 @@ Imports HGM8140Z.Common_6100N
 Imports HGM8140Z.Define_6100N
 Imports HGM8140Z.Mod_Enum_6100N
 Imports HGM8140Z.ParaSet_6100N
-Imports NorleNix.Common
+Imports SmartGen.Common
 Public Class Frm_Out_Relay_Com
     ''' <summary>
     ''' These hold ConfigList indices for output ID_1, set once in Load.
