@@ -30,6 +30,9 @@ Public Class EditConfigShort_
     Public Enum CVType As Byte
         正常显示 = 0
         显示时间
+        '页面设计器中的其他名称：数值显示(0)、时间显示(1)
+        CVType_Integer = 0 : CUpDown = 0 : vName = 0 : Value = 0 : CView = 0 : numtrackbar = 0 : CVNumText = 0 : CNumeric = 0 : CVNumberic = 0
+        CVType_Float = 1 : CTrackBar = 1 : vValue = 1 : Time_Up = 1
     End Enum
 
     Private IfInit As Boolean = False
@@ -111,6 +114,7 @@ Public Class EditConfigShort_
             Return _numMin
         End Get
         Set(ByVal value As Double)
+            _numMin = value
         End Set
     End Property
     <ComponentModel.Description("NumericUpDown1控件每次增加或减少数量")> _
