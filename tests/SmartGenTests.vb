@@ -1,6 +1,8 @@
 Imports System.Net
 Imports System.Net.Sockets
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class SmartGenTests
 
     <Fact>

@@ -86,6 +86,7 @@ Public Class HAT530P
 
         If Not Common.fr Is Nothing Then
             Common.fr.Close()
+            Common.fr = Nothing
         End If
 
         TV.ExpandAll()
@@ -129,8 +130,8 @@ Public Class HAT530P
 
         Common.fr.Text = e.Node.Text
         Common.fr.AutoScroll = True
-        Common.fr.AutoSize = True
-        Common.fr.AutoSizeMode = Windows.Forms.AutoSizeMode.GrowAndShrink
+        ' No AutoSize: a maximized child has the MDI client's size anyway, and under Mono AutoSize on
+        ' a maximized MDI child resizes it without end.
         ' A maximized MDI child without a control box fills the main window and cannot be closed
         ' by the user.
         Common.fr.MdiParent = Common.Frm_MDI

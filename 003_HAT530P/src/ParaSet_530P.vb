@@ -4,7 +4,7 @@ Option Explicit On
 ''' Module members are Shared, so each array below exists once for the whole application. The arrays
 ''' are mutable, so assigning to an element changes that label for every form that reads it.
 ''' </summary>
-Module ParaSet_530P
+Public Module ParaSet_530P
     ''' <summary>
     ''' The leading number on each entry equals its array index, so the list position is the value.
     ''' Keep the entries in order and append rather than insert.

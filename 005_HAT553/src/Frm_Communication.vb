@@ -67,6 +67,12 @@ Public Class Frm_Communication
         End If
     End Sub
 
+    Private Sub Frm_Communication_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Clears the flags that Load sets, as frmWatch does.
+        ComCmd.RMonitorConfig = False
+        ComCmd.OnCommunicationSet = False
+    End Sub
+
     Private Sub DisplayData()
 
         ' Values are shown and writable only when the link is healthy and the monitored controller

@@ -62,9 +62,8 @@ Module Mod_Event
         numofRec = InData(0)
         index = InData(1)
         If numofRec = 0 Then
-            ' With zero records the array keeps one default element rather than none, and
-            ' ReadOverEvent is not raised.
-            ReDim EventRecord(0)
+            ' With zero records the array is empty, and ReadOverEvent is not raised.
+            ReDim EventRecord(-1)
             Return True
         End If
         ReDim EventRecord(numofRec - 1)

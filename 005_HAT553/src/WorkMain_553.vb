@@ -86,6 +86,7 @@ Module WorkMain_553
                             Thread.Sleep(50)
 
                         Else
+                            WriteModaddr = 0
                             MsgboxShow(Common_553.Info(ParaSet_553.info_Text.密码错误或无权操作))
                         End If
                     End If
@@ -272,6 +273,7 @@ Module WorkMain_553
                         Case Common_553.ReadRCCResult.Answer0, Common_553.ReadRCCResult.DiValue0
                             ComCmd.WriteJZData = 0
                             MsgBox(Common_553.Info(ParaSet_553.info_Text.写入失败下位机不允许远程配置), MsgBoxStyle.Information, Common_553.Info(ParaSet_553.info_Text.提示))
+                            Return
                     End Select
 
                     If OperatePower = 0 Or OperatePower = 2 Then
@@ -339,6 +341,7 @@ Module WorkMain_553
                         Case Common_553.ReadRCCResult.Answer0, Common_553.ReadRCCResult.DiValue0
                             ComCmd.ClrEventLog = False
                             MsgBox(Common_553.Info(ParaSet_553.info_Text.写入失败下位机不允许远程配置), MsgBoxStyle.Information, Common_553.Info(ParaSet_553.info_Text.提示))
+                            Return
                     End Select
                     ' Only level 0 is prompted. Every other level may clear the log.
                     If OperatePower = 0 Then
@@ -375,6 +378,7 @@ Module WorkMain_553
                             RemoteContorlFlag = 1
                             ComCmd.RemoteControl = 0
                             MsgBox(Common_553.Info(ParaSet_553.info_Text.操作失败下位机不允许远程控制), MsgBoxStyle.Information, Common_553.Info(ParaSet_553.info_Text.提示))
+                            Return
                     End Select
 
                     If RemoteContorlFlag = 0 Then

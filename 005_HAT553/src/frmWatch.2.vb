@@ -354,11 +354,10 @@ Partial Public Class frmWatch
     End Sub
 
     ''' <summary>
-    ''' There is no Handles clause, so this handler serves both LEDs only if it is wired up
-    ''' elsewhere. The late-bound sender.name needs Option Strict Off. Any other sender gets an
-    ''' empty tooltip.
+    ''' Serves both voltage LEDs. The late-bound sender.name needs Option Strict Off. Any other
+    ''' sender gets an empty tooltip.
     ''' </summary>
-    Private Sub PicLed2_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PicLed2_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles PicLed1.MouseEnter, PicLed2.MouseEnter
         Dim ToolTipStr As String = ""
         Select Case sender.name
             Case PicLed1.Name
@@ -374,7 +373,7 @@ Partial Public Class frmWatch
     ''' <summary>
     ''' Hides the tooltip for the control that raised the event.
     ''' </summary>
-    Private Sub PicLed4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PicLed4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicLed1.MouseLeave, PicLed2.MouseLeave
         ToolTip1.Hide(DirectCast(sender, System.Windows.Forms.IWin32Window))
     End Sub
 

@@ -322,13 +322,13 @@ Partial Public Class frmWatch
     ''' Every command handler in this form sets the same three fields, always with WorkNum = 8, and
     ''' changes only the flag and the code.
     ''' </summary>
-    Private Sub Btn_11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_11.Click, Button1.Click
+    Private Sub Btn_11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_11.Click
         RemoteContorlFlag = 1
         ComCmd.RemoteControl = 13
         WorkNum = 8
     End Sub
 
-    Private Sub Btn_12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_12.Click, Button2.Click
+    Private Sub Btn_12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_12.Click
         RemoteContorlFlag = 0
         ComCmd.RemoteControl = 13
         WorkNum = 8
@@ -390,7 +390,7 @@ Partial Public Class frmWatch
         WorkNum = 8
     End Sub
 
-    Private Sub PictureBox7_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox7_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.MouseEnter
 
         ' CType throws InvalidCastException if this handler is attached to anything other than a
         ' PictureBox.
@@ -406,7 +406,7 @@ Partial Public Class frmWatch
         End Select
     End Sub
 
-    Private Sub PictureBox7_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox7_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.MouseLeave
         Dim picBox As PictureBox = CType(sender, PictureBox)
         picBox.BackColor = Color.Transparent
         picBox.Tag = False
