@@ -8,8 +8,8 @@ Module Define
     ''' CurrentContr is declared without New, so it holds Nothing until assigned.
     ''' CurrentMonitorContr below exists from module load.
     ''' </summary>
-    Public CurrentContr As Common '当前设置的控制器参数
-    Public CurrentMonitorContr As Common = New Common '当前监控的控制器参数
+    Public CurrentContr As SmartGen.Common '当前设置的控制器参数
+    Public CurrentMonitorContr As SmartGen.Common = New SmartGen.Common '当前监控的控制器参数
     ''' <summary>
     ''' These word arrays stay Nothing until something sizes them, so indexing one before that
     ''' throws.

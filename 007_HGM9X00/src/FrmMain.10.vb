@@ -475,7 +475,7 @@ Partial Public Class FrmMain
             Else
                 ' The converter is created with the model name "HGM8140" and True. Success is
                 ' reported only from the Boolean that ConvertConfigFile returns.
-                Dim CurrentContr = New HGM8140S.HGM6100N("HGM8140", True)
+                Dim CurrentContr = New HGM8140Z.HGM8140Z("HGM8140", True)
                 Dim result As Boolean = CurrentContr.ConvertConfigFile(Path, Content)
                 If result Then
                     MsgBox(Common.Info(ParaSet.info_Text.文件保存成功), MsgBoxStyle.Exclamation, Common.Info(ParaSet.info_Text.提示))
@@ -506,7 +506,7 @@ Partial Public Class FrmMain
                 MsgBox(Common.Info(ParaSet.info_Text.文件类型错误), MsgBoxStyle.Exclamation, Common.Info(ParaSet.info_Text.提示))
                 Exit Sub
             Else
-                Dim CurrentContr = New HGM8140S.HGM6100N("HGM8140", True)
+                Dim CurrentContr = New HGM8140Z.HGM8140Z("HGM8140", True)
                 Dim result As Boolean = CurrentContr.ConvertConfigFile(Path, Content)
                 If result Then
                     MsgBox(Common.Info(ParaSet.info_Text.文件保存成功), MsgBoxStyle.Exclamation, Common.Info(ParaSet.info_Text.提示))
@@ -598,7 +598,7 @@ Partial Public Class FrmMain
     Private Sub SetContrClass(ByRef contr As SmartGen.Common, Optional ifSetContrName As Boolean = True)
         Select Case Define.CurrentMonitorModuleName
             Case "HGM8140", "HGM8140M", "HGM8140D"
-                contr = New HGM8140S.HGM6100N(Define.CurrentMonitorModuleName, ifSetContrName)
+                contr = New HGM8140Z.HGM8140Z(Define.CurrentMonitorModuleName, ifSetContrName)
             Case "HGM8140Z", "HGM8140ZM", "HGM8140ZD"
                 contr = New HGM8140Z.HGM8140Z(Define.CurrentMonitorModuleName, ifSetContrName)
         End Select
@@ -624,7 +624,7 @@ Partial Public Class FrmMain
             ' its model name.
             Define.InitValue(0) = "HGM8140"
             ' Replaces Define.CurrentContr, and LoadTree then rebuilds TreeView1 from it.
-            Define.CurrentContr = New HGM8140S.HGM6100N(Define.InitValue(0), True)
+            Define.CurrentContr = New HGM8140Z.HGM8140Z(Define.InitValue(0), True)
             Define.CurrentContr.LoadTree(TreeView1)
             ' The title is read only after the new controller has been created and the tree
             ' loaded.
@@ -652,7 +652,7 @@ Partial Public Class FrmMain
                     ToolStripTextBox4.Visible = False
                     ToolStripLabel4.Visible = False
                     SmartGen.Common.fr.Close()
-                    Define.CurrentContr = New HGM8140S.HGM6100N(Define.InitValue(0), True)
+                    Define.CurrentContr = New HGM8140Z.HGM8140Z(Define.InitValue(0), True)
                     Define.CurrentContr.LoadTree(TreeView1)
                 Case "HGM8140Z", "HGM8140ZM", "HGM8140ZD"
                     ToolStripTextBox4.Text = ""

@@ -428,7 +428,7 @@ Partial Public Class FrmMain
                             ' changes. Reopening a file of the current model reuses them.
                             If Not Define.InitValue(0) = contype Then
                                 Define.InitValue(0) = contype
-                                Define.CurrentContr = New HGM8140S.HGM6100N(Define.InitValue(0), True)
+                                Define.CurrentContr = New HGM8140Z.HGM8140Z(Define.InitValue(0), True)
                                 Define.CurrentContr.LoadTree(Me.TreeView1)
                             End If
                         Case "HGM8140Z", "HGM8140ZM", "HGM8140ZD"

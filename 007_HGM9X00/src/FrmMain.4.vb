@@ -133,11 +133,11 @@ Partial Public Class FrmMain
 
         Select Case (InitValue(0))
             Case "HGM8140"
-                CurrentContr = New HGM8140S.HGM6100N(InitValue(0), True)
+                CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
             Case "HGM8140M"
-                CurrentContr = New HGM8140S.HGM6100N(InitValue(0), True)
+                CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
             Case "HGM8140D"
-                CurrentContr = New HGM8140S.HGM6100N(InitValue(0), True)
+                CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
             Case "HGM8140Z"
                 CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
             Case "HGM8140ZM"
@@ -148,7 +148,7 @@ Partial Public Class FrmMain
             ' overwritten to match.
             Case Else
                 InitValue(0) = "HGM8140"
-                CurrentContr = New HGM8140S.HGM6100N(InitValue(0), True)
+                CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
         End Select
         Works()
         ComCheck()
@@ -187,7 +187,7 @@ Partial Public Class FrmMain
         ' Addresses are kept to 1–254. Text that is out of range or not numeric becomes 1, so "0",
         ' "255" and "abc" all give 1, while "12abc" gives 12.
         ModAddr = CByte(IIf(Val(ToolStripTextBox3.Text) > 254 Or Val(ToolStripTextBox3.Text) < 1, 1, Val(ToolStripTextBox3.Text)))
-        If ToolStripTextBox3.Text <> Str(ModAddr) Then ToolStripTextBox3.Text = ModAddr
+        If ToolStripTextBox3.Text <> CStr(ModAddr) Then ToolStripTextBox3.Text = ModAddr
         SmartGen.Common.ModAddr = ModAddr
     End Sub
 
@@ -415,7 +415,7 @@ Partial Public Class FrmMain
                     SmartGen.Common.Frm_MDI = Me
                     SmartGen.Common.TopLable = Label1
                     SmartGen.Common.ProgressBar = ToolStripProgressBar1
-                    CurrentContr = New HGM8140S.HGM6100N(InitValue(0), True)
+                    CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
                     CurrentContr.LoadTree(TreeView1)
                 Case "HGM8140Z", "HGM8140ZM", "HGM8140ZD"
                     SmartGen.Common.Frm_MDI = Me
@@ -500,5 +500,14 @@ Partial Public Class FrmMain
 
     Private Sub ToolStripButton7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
         ComCheck()
+    End Sub
+
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
+        CurrentContr.TreeViewEvents(e)
+    End Sub
+
+    '传送时（进度条显示）显示取消按钮
+    Private Sub ToolStripProgressBar1_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripProgressBar1.VisibleChanged
+        Button1.Visible = ToolStripProgressBar1.Available
     End Sub
 End Class

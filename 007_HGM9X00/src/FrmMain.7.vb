@@ -108,7 +108,7 @@ Partial Public Class FrmMain
             Exit Sub
         End If
         ' Only an operator power above zero may open the permission settings.
-        If Define.OperatePower > 0 Then
+        If SmartGen.Common.OperatePower > 0 Then
             OperateSet.ShowDialog() '修改密码
             OperateSet.Close() '修改密码
         End If
@@ -120,7 +120,7 @@ Partial Public Class FrmMain
         ' Only OK clears CancelFlag and hides the progress controls. Cancel leaves the transfer
         ' running.
         If ss = MsgBoxResult.Ok Then
-            Define.CancelFlag = 0
+            SmartGen.Common.CancelFlag = False
             ToolStripProgressBar1.Visible = False
             Button1.Visible = False
             ' Lets the hidden controls repaint before the handler returns.

@@ -142,7 +142,7 @@ Partial Public Class FrmMain
             Me.繁体中文ToolStripMenuItem1.Checked = True
             InitValue(1) = CStr(2)
 
-            Language = 2
+            SmartGen.Common.Language = 2
             ' Every branch applies the same culture and reloads the tree, and differs only in the
             ' title. Unknown models get the HGM8140 title.
             Select Case InitValue(0)
@@ -296,7 +296,7 @@ Partial Public Class FrmMain
                     SmartGen.Common.fr.Close()
                     ' HGM8140 models get a new controller object that builds its own tree, instead
                     ' of the HGM9000 setup above.
-                    CurrentContr = New HGM8140S.HGM6100N(InitValue(0), True)
+                    CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
                     CurrentContr.LoadTree(Me.TreeView1)
                 Case "HGM8140Z", "HGM8140ZM", "HGM8140ZD"
                     ToolStripTextBox4.Text = ""

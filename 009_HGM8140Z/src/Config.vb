@@ -98,8 +98,7 @@ Public Class BigConfig
         If Me Is BigConfig_Display_2200 Then
             If Define_6100N.RealTimeData(50) < 15 Then
                 Count = 13
-            End If
-            If Define_6100N.RealTimeData(50) < 16 Then
+            ElseIf Define_6100N.RealTimeData(50) < 16 Then
                 Count = 14
             End If
         End If
@@ -134,8 +133,7 @@ Public Class BigConfig
         If Me Is BigConfig_Display_2200 Then
             If Define_6100N.RealTimeData(50) < 15 Then
                 Count = 13
-            End If
-            If Define_6100N.RealTimeData(50) < 16 Then
+            ElseIf Define_6100N.RealTimeData(50) < 16 Then
                 Count = 14
             End If
         End If
@@ -172,7 +170,6 @@ Public Class BigConfig
                 End If
                 If Me Is BigConfig_IP_2500 Then
                     If i >= 6 And i <= 11 And (Not ComCmd.WriteMAC) Then
-                        i += 1
                         Continue For
                     End If
                 End If
@@ -191,7 +188,7 @@ Public Class BigConfig
                     End If
                 End If
                 ' On cancel, writes already sent stay on the device.
-                If Not CancelFlag Then
+                If CancelFlag Then
                     If Not ReadWriteData(0, 6, ConfigList(i).Address, ConfigList(i).IndataValue, 0, -1) Then
                         If MsgBox(Info(ParaSet_6100N.info_Text.写入数据失败), MsgBoxStyle.RetryCancel Or MsgBoxStyle.Exclamation, Nothing) = MsgBoxResult.Retry Then
                             ' Stepping back makes Next retry the same item.

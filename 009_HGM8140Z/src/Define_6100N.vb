@@ -1,7 +1,5 @@
 Module Define_6100N
 
-    '全局配置
-    Public WorkNum As Byte = 1
 #Region "全局配置"
     Public Structure Curve
         Public Points As Point()
@@ -70,7 +68,6 @@ Module Define_6100N
     ''' An upper bound of 19 gives 20 elements, indices 0 to 19.
     ''' </summary>
     Public JZSJData(19) As UInt16
-    Public ReadValueFlag As Boolean = False
 
 #End Region
 

@@ -17,7 +17,7 @@ Public Class Frm_Out_Delay_User
     ''' </summary>
     Private Sub Frm_Out_Delay_User_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
         If Enabled = True Then
-            If Define_6100N.ReadValueFlag Then
+            If ReadValueFlag Then
                 ReadValue()
             Else
                 WriteValue()

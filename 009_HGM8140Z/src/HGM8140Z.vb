@@ -291,8 +291,6 @@ Public Class HGM8140Z
         If fr Is Nothing Then Return
         fr.Text = e.Node.Text
         fr.AutoScroll = True
-        fr.AutoSize = True
-        fr.AutoSizeMode = AutoSizeMode.GrowAndShrink
         ' The page is hosted as a maximized MDI child without a control box, so it can only be
         ' replaced through the tree.
         fr.MdiParent = Frm_MDI
@@ -488,6 +486,11 @@ Public Class HGM8140Z
                 ' This block starts at field 106, so item 0 reads characters 541-545.
                 BigConfig_1106.ConfigList(i).IndataValue = CUShort(Val(Mid(tempStr, (i + 106) * 5 + 11, 5)))
             Next
+            ' The open page takes the converted values first, so SaveFile's toggle does not
+            ' write its old controls back over them.
+            ReadValueFlag = True
+            fr.Enabled = False
+            fr.Enabled = True
 
             Dim tempstring As String
             ' This drops the last four characters, which assumes a dot and three-letter extension:

@@ -138,7 +138,7 @@ Module WorkMain_6100N
                         WorkNum = 5
                     ElseIf ComCmd.ReadEventLog Then
                         WorkNum = 6
-                    ElseIf ComCmd.RConfig Then
+                    ElseIf ComCmd.ClrEventLog Then
                         WorkNum = 7
                     ElseIf ComCmd.WriteJZData = &HFFFFFFFFFFFFFFFFUL Then
                         WorkNum = 8
@@ -247,6 +247,7 @@ Module WorkMain_6100N
                             ProgressBar.Visible = False
                             Return
                     End Select
+                    CancelFlag = True
                     ReadValueFlag = False
                     fr.Enabled = False
                     fr.Enabled = True                            '策略改变，不能进入写入模式
@@ -481,7 +482,7 @@ Module WorkMain_6100N
                     End Select
                     If Common_6100N.ClearMoreEvent = False Then
                         MsgBox(Common_6100N.Info(ParaSet_6100N.info_Text.清除历史记录失败), MsgBoxStyle.Information, Common_6100N.Info(ParaSet_6100N.info_Text.提示))
-                        ComCmd.ClrEventLog = False
+                        ComCmd.ClrMoreEventLog = False
                     Else
                         MsgBox(Common_6100N.Info(ParaSet_6100N.info_Text.清除历史记录成功), MsgBoxStyle.Information, Common_6100N.Info(ParaSet_6100N.info_Text.提示))
                     End If
@@ -554,8 +555,12 @@ Module WorkMain_6100N
         Dim fullFilePath As String = ""
         If exceptionFlag Or debugLogFile Then
             ' The log path is only set when the call will log. Writes append only to a Log.txt
-            ' that already exists, and this routine never creates it.
-            dbgFilePath = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Log.txt"
+            ' that already exists, and this routine never creates it. Reading the path may fail
+            ' (the folder cannot be created), which must not stop the caller.
+            Try
+                dbgFilePath = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Log.txt"
+            Catch ex As Exception
+            End Try
         End If
 
         If exceptionFlag And debugException Then

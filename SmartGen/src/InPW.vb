@@ -1,7 +1,7 @@
 ''' <summary>
 ''' 口令输入框：与 Common.OperatePW 比较，得到操作权限 Common.OperatePower。
 ''' 工程师口令 (1,0) 为 1（配置、校准、清除记录、遥控都可），技术员1 (0,0) 为 2（配置写入），
-''' 技术员2 (0,1) 为 3（校准）。口令错误时不关闭；取消不改变权限。
+''' 技术员2 (0,1) 为 3（校准）。未设口令时空口令即可通过。口令错误时不关闭；取消不改变权限。
 ''' </summary>
 Public Class InPW
 
@@ -16,7 +16,6 @@ Public Class InPW
 
     ''' <summary>口令对应的权限，0 = 无</summary>
     Public Shared Function PowerOf(ByVal password As String) As Byte
-        If password = "" Then Return 0
         If password = Common.OperatePW(1, 0) Then Return 1
         If password = Common.OperatePW(0, 0) Then Return 2
         If password = Common.OperatePW(0, 1) Then Return 3

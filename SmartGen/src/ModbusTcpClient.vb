@@ -56,7 +56,7 @@ Public Class ModbusTcpClient
             Dim pdu() As Byte = ReadExactly(s, (CInt(head(4)) << 8 Or head(5)) - 1)
             If ((CInt(head(0)) << 8) Or head(1)) <> id OrElse pdu(0) <> expectedFun Then Return
             Select Case pdu(0)
-                Case 1, 2, 3, 4
+                Case 1, 2, 3, 4, 11
                     ReadData = pdu.Skip(2).Take(pdu(1)).ToArray()
                 Case Else
                     ReadData = pdu.Skip(3).Take(2).ToArray()

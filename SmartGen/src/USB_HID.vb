@@ -12,8 +12,10 @@ Public Class USB_HID
     Private Shared ReadOnly readBuf(255) As Byte
 
     Private Shared Function Open() As Boolean
-        If device IsNot Nothing Then Return True
         Try
+            ' 设备路径换了（设置、测试）就换用新的设备
+            If device IsNot Nothing AndAlso device.Name = Path.GetFullPath(DevicePath) Then Return True
+            Close()
             device = New FileStream(DevicePath, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1, True)
             device.BeginRead(readBuf, 0, readBuf.Length, AddressOf ReadDone, device)
             Return True
