@@ -691,6 +691,7 @@ EndErr:
             _BaudRate = My.Settings.BaudRate
             _Parity = My.Settings.Parity
             _StopBits = My.Settings.StopBits
+            SmartGen.USB_HID.DevicePath = My.Settings.HidDevice
 
         Catch ex As Exception
 
@@ -738,6 +739,7 @@ EndErr:
         My.Settings.BaudRate = _BaudRate
         My.Settings.Parity = _Parity
         My.Settings.StopBits = _StopBits
+        My.Settings.HidDevice = SmartGen.USB_HID.DevicePath
         My.Settings.Save()
 
     End Sub
@@ -876,21 +878,21 @@ EndErr:
                 If ReadWriteData(ModAddr, 12, i - 1, 1, 41) = False Then Return False
                 ReadEvent(j)
                 j += 1
-                FrmMain.ToolStripProgressBar1.Value = 10 + 90 \ EventNum * j
+                FrmMain.ToolStripProgressBar1.Value = 10 + 90 * j \ EventNum
             Next
         Else
             For i = RNum To 1 Step -1
                 If ReadWriteData(ModAddr, 12, i - 1, 1, 41) = False Then Return False
                 ReadEvent(j)
                 j += 1
-                FrmMain.ToolStripProgressBar1.Value = 10 + 90 \ EventNum * j
+                FrmMain.ToolStripProgressBar1.Value = 10 + 90 * j \ EventNum
             Next
 
             For i = EventNum To RNum + 1 Step -1
                 If ReadWriteData(ModAddr, 12, i - 1, 1, 41) = False Then Return False
                 ReadEvent(j)
                 j += 1
-                FrmMain.ToolStripProgressBar1.Value = 10 + 90 \ EventNum * j
+                FrmMain.ToolStripProgressBar1.Value = 10 + 90 * j \ EventNum
             Next
         End If
 
@@ -928,21 +930,21 @@ EndErr:
                 If ReadWriteData(ModAddr, 12, i - 1, 1, 45) = False Then Return False
                 ReadEvent560(j)
                 j += 1
-                FrmMain.ToolStripProgressBar1.Value = 10 + 90 \ EventNum * j
+                FrmMain.ToolStripProgressBar1.Value = 10 + 90 * j \ EventNum
             Next
         Else
             For i = RNum To 1 Step -1
                 If ReadWriteData(ModAddr, 12, i - 1, 1, 45) = False Then Return False
                 ReadEvent560(j)
                 j += 1
-                FrmMain.ToolStripProgressBar1.Value = 10 + 90 \ EventNum * j
+                FrmMain.ToolStripProgressBar1.Value = 10 + 90 * j \ EventNum
             Next
 
             For i = EventNum To RNum + 1 Step -1
                 If ReadWriteData(ModAddr, 12, i - 1, 1, 45) = False Then Return False
                 ReadEvent560(j)
                 j += 1
-                FrmMain.ToolStripProgressBar1.Value = 10 + 90 \ EventNum * j
+                FrmMain.ToolStripProgressBar1.Value = 10 + 90 * j \ EventNum
             Next
         End If
 
@@ -1509,7 +1511,8 @@ EndErr:
             SmartGen.Common.debugPrint("切换了_StopBits @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
         End If
 
-        If ReadWriteData(ModAddr, 11, 0, 6) = False Then
+        ' A 5-byte exception reply fails the length/CRC check, so a refusal is seen only in Return_FunNum.
+        If ReadWriteData(ModAddr, 11, 0, 6) = False AndAlso Return_FunNum <> &H8B01 Then
             ContrMonitorName = "XXX"
             ' A failed identify toggles the stop bits between 1 and 2, so the next attempt tries
             ' the other setting.

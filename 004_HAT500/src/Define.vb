@@ -19,8 +19,9 @@ Module Define
     Public InData() As UInt16
     Public ModInfo() As UInt16
     Public COM As New IO.Ports.SerialPort
-    Public WithEvents CurrentContr As Common
-    Public WithEvents CurrentMonitorContr As New Common
+    Public WithEvents CurrentContr As SmartGen.Common
+    Public WithEvents CurrentMonitorContr As SmartGen.Common
+    Public inPw As SmartGen.InPW
     Public EventLog(,) As String
     Public GetName() As String
     Public GetFunName() As String
@@ -42,6 +43,17 @@ Module Define
     ''' </summary>
     Public Const HAT560_PY1 As Integer = 51
     Public Const HAT560_PY2 As Integer = 59
+
+    ''' <summary>
+    ''' HAT560 寄存器地址（代码中没有给出数值，选定）：配置第一段 0-50 读写同址，第二段在 HAT560_WConfig_Addr2（100-107，
+    ''' 读时加 HAT560_RConfig_InitAddr，故其为 0）；实时数据 200-219；日期时间 300-319；校准块从 CompanyJZAddr + 20 起（420-434）。
+    ''' </summary>
+    Public Const HAT560_RConfig_InitAddr As UInt16 = 0
+    Public Const HAT560_WConfig_Addr1 As UInt16 = 0
+    Public Const HAT560_WConfig_Addr2 As UInt16 = 100
+    Public Const JianKongAddr As UInt16 = 200
+    Public Const HAT560_Adjust_Addr As UInt16 = 300
+    Public Const CompanyJZAddr As UInt16 = 400
 
     ''' <summary>
     ''' Section offsets chain from the one before: timers 0, system 12, input 35, output 35 (input

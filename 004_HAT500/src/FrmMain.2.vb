@@ -68,7 +68,7 @@ Partial Public Class FrmMain
         Return result
     End Function
 
-    Private Sub 另存为ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub 另存为ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 另存为ToolStripMenuItem.Click
         Dim FileNumb, i As Integer
         Dim Strtemp As String
         Dim SaveDialog As New SaveFileDialog()
@@ -96,7 +96,7 @@ Partial Public Class FrmMain
         End With
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click, 读取配置RToolStripMenuItem.Click
         ' If the model on screen already matches the connected unit, it is kept as is. HAT560N and
         ' HAT560NBC count as the same model. Otherwise the screen is rebuilt for the unit's model
         ' before the read starts.
@@ -172,7 +172,7 @@ Partial Public Class FrmMain
         ToolStripProgressBar1.Visible = True
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) 
+    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click, 写入配置WToolStripMenuItem.Click
         ' Either 560 variant may be written to either 560 unit. Any other model must match the
         ' connected unit exactly, or nothing is written.
         If (ContrMonitorName.StartsWith("HAT560N") = True And InitValue(0).StartsWith("HAT560N") = True) Then
@@ -222,11 +222,11 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub 打印PToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 打印PToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打印PToolStripMenuItem.Click
         PrintConfig.f()
     End Sub
 
-    Private Sub 中文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 中文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 中文ToolStripMenuItem.Click
         英文ToolStripMenuItem.Checked = False
         中文ToolStripMenuItem.Checked = True
         ' InitValue(1) must change together with Language. The Save As label reads InitValue(1),
@@ -241,7 +241,7 @@ Partial Public Class FrmMain
         Me.TreeView1.SelectedNode = Me.TreeView1.Nodes.Item(0)
     End Sub
 
-    Private Sub 英文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 英文ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 英文ToolStripMenuItem.Click
         英文ToolStripMenuItem.Checked = True
         中文ToolStripMenuItem.Checked = False
         InitValue(1) = 1
@@ -252,7 +252,7 @@ Partial Public Class FrmMain
         Me.TreeView1.SelectedNode = Me.TreeView1.Nodes.Item(0)
     End Sub
 
-    Private Sub HAT560ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HAT560ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HAT560ToolStripMenuItem.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, Info(info_Text.警告)) = vbOK Then
             If fr IsNot Nothing Then fr.Close()
             InitValue(0) = "HAT560N"
@@ -273,7 +273,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub HAT560NBCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HAT560NBCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HAT560NBCToolStripMenuItem.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, Info(info_Text.警告)) = vbOK Then
             If fr IsNot Nothing Then fr.Close()
             InitValue(0) = "HAT560NBC"
@@ -291,7 +291,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub HAT553VToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HAT553VToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HAT553VToolStripMenuItem.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, Info(info_Text.警告)) = vbOK Then
             If fr IsNot Nothing Then fr.Close()
             InitValue(0) = "HAT553LT"
@@ -311,7 +311,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub HAT553ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HAT553ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HAT553ToolStripMenuItem.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, Info(info_Text.警告)) = vbOK Then
             If fr IsNot Nothing Then fr.Close()
             InitValue(0) = "HAT553"
@@ -329,7 +329,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub HAT552ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HAT552ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HAT552ToolStripMenuItem.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, Info(info_Text.警告)) = vbOK Then
             If fr IsNot Nothing Then fr.Close()
             InitValue(0) = "HAT552"
@@ -337,6 +337,7 @@ Partial Public Class FrmMain
             CurrentContr.LoadTree(TreeView1)
             ComCheck()
             Me.Text = InitValue(0) & "   V" & System.Windows.Forms.Application.ProductVersion
+            打印PToolStripMenuItem.Visible = False
             ToolStripTextBox4.Visible = False
             ToolStripLabel4.Visible = False
             ToolStripTextBox4.Text = ""
@@ -346,11 +347,11 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub 模块ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 模块ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 模块ToolStripMenuItem.Click
 
     End Sub
 
-    Private Sub HAT520ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HAT520ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HAT520ToolStripMenuItem.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, Info(info_Text.警告)) = vbOK Then
             If fr IsNot Nothing Then fr.Close()
             ' ModelInit with its default argument resets the title, the toolbar file box and the
@@ -363,7 +364,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub HAT530ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HAT530ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HAT530ToolStripMenuItem.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, Info(info_Text.警告)) = vbOK Then
             If fr IsNot Nothing Then fr.Close()
             ComCheck()
@@ -374,7 +375,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub HAT530PToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HAT530PToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HAT530PToolStripMenuItem.Click
         If MsgBox(Info(info_Text.新建), MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, Info(info_Text.警告)) = vbOK Then
             If fr IsNot Nothing Then fr.Close()
             InitValue(0) = "HAT530P"

@@ -42,7 +42,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Public Sub Linguister()
         ' A Language value of 0 applies the Chinese texts, even though the flag is named enu.
-        Dim enu As Boolean = (Common.Language = 0)
+        Dim enu As Boolean = (SmartGen.Common.Language = 0)
         If enu = True Then
             MenuStrip.Text = "MenuStrip1"
             StatusStrip.Text = "StatusStrip"
@@ -93,7 +93,7 @@ Partial Public Class FrmMain
         Else
             ' A value of 2 leaves every text as it is, so only values other than 0 and 2 reach the
             ' English branch below.
-            Dim chs As Boolean = (Common.Language = 2)
+            Dim chs As Boolean = (SmartGen.Common.Language = 2)
             If chs = True Then
             Else
                 FileMenu.Text = "File(&F)"
@@ -137,21 +137,17 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Shows the all-users application data folder in a message box. There is no Handles clause, so
-    ''' clicking the label does nothing unless this is attached with AddHandler.
+    ''' Shows the all-users application data folder in a message box.
     ''' </summary>
-    Private Sub ToolStripStatusLabel1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripStatusLabel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel1.Click
         System.Windows.Forms.MessageBox.Show(My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData, "Path")
     End Sub
 
-    ''' <summary>
-    ''' There is no Handles clause, so this runs only when attached with AddHandler.
-    ''' </summary>
-    Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
         ' The combo's item order must follow the StopBits enum: index 0 gives One (1), index 1
         ' gives Two (2), index 2 gives OnePointFive (3). With nothing selected, SelectedIndex is
         ' -1 and the value becomes None (0).
-        Define.COM.StopBits = CType(Me.ToolStripComboBox1.SelectedIndex + 1, IO.Ports.StopBits)
+        SmartGen.Common._StopBits = CType(Me.ToolStripComboBox1.SelectedIndex + 1, IO.Ports.StopBits)
     End Sub
 
 End Class

@@ -25,7 +25,7 @@ Partial Public Class FrmMain
     Dim LFlag As Boolean
     Dim PNodeIndex, ChildIndex As Integer
 
-    Private Sub FrmMain_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub FrmMain_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
         ' KeyName collects the hidden key sequence; past three characters it is cleared and that
         ' key press is dropped.
         If KeyName.Length > 3 Then
@@ -109,7 +109,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Sub FrmMain_load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Sub FrmMain_load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         debugPrint(String.Format(CStr(Now), "yyyy-MM-dd HH:mm:ss.fff").ToString() + My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Log.txt", False)
         Dim pName As String
         pName = Process.GetCurrentProcess.ProcessName
@@ -221,12 +221,12 @@ Partial Public Class FrmMain
         TreeView1.SelectedNode = TreeView1.Nodes(0)
     End Sub
 
-    Private Sub ToolStripTextBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripTextBox3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripTextBox3.SelectedIndexChanged
         ' Every list item is from 1 to 254, so CByte cannot overflow here.
         ModAddr = CByte(ToolStripTextBox3.Text)
     End Sub
 
-    Private Sub ToolStripTextBox3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripTextBox3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripTextBox3.TextChanged
 
         ' Typed text outside 1 to 254 becomes 1. Non-numeric text gives Val = 0, so "abc" -> 1 and
         ' "300" -> 1.
@@ -270,7 +270,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ToolStripSplitButton1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripSplitButton1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripSplitButton1.SelectedIndexChanged
         ' The chosen port name is saved in InitValue(2), where ComCheck reads it on the next scan.
         InitValue(2) = ToolStripSplitButton1.Text
         If InitValue(2) = "USB" Then
@@ -288,7 +288,7 @@ Partial Public Class FrmMain
         OpenCom("")
     End Sub
 
-    Private Sub 端口UToolStripMenuItem_DropDownItemClicked_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub 端口UToolStripMenuItem_DropDownItemClicked_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 端口UToolStripMenuItem.DropDownItemClicked
         For k = 0 To 端口UToolStripMenuItem.DropDownItems.Count - 1
 
             If 端口UToolStripMenuItem.DropDownItems.Item(k).Selected Then
@@ -304,12 +304,12 @@ Partial Public Class FrmMain
         Next
     End Sub
 
-    Private Sub 端口UToolStripMenuItem_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub 端口UToolStripMenuItem_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles 端口UToolStripMenuItem.DropDownOpening
         端口UToolStripMenuItem.DropDownItems.Item(ToolStripSplitButton1.SelectedIndex + 1).Select()
 
     End Sub
 
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
         ' The error flag is cleared before the ports are scanned again.
         Com_Err = False
         ComCheck()
@@ -435,6 +435,28 @@ Partial Public Class FrmMain
         End Select
 
 
+    End Sub
+
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles TreeView1.AfterSelect
+        ' 旧型号的树由主程序自己建（与 TreeLanguage 的条件相同），页面也由主程序打开；其余交给控制器类
+        If (InitValue(0) = "HAT560N" Or InitValue(0) = "HAT560NBC" Or InitValue(0) = "HAT520N" Or InitValue(0) = "HAT530N") Or CurrentContr Is Nothing Then
+            OpenOldModelPage(e)
+        Else
+            CurrentContr.TreeViewEvents(e)
+        End If
+    End Sub
+
+    Private Sub FrmMain_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        SaveConfig()
+    End Sub
+
+    Private Sub FrmMain_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Mono 在通讯等待的 DoEvents 里关闭主窗口时丢掉退出消息，程序留在后台：主窗口关闭即结束程序
+        If My.Application.ApplicationContext.MainForm Is Me Then End
+    End Sub
+
+    Private Sub ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem.Click
+        Me.Close()
     End Sub
 
 End Class

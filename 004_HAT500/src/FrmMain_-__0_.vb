@@ -16,7 +16,7 @@ Partial Public Class FrmMain
     ''' status icon. If the link is up it runs the controller's main cycle and, on the first good
     ''' connection, offers to read the controller's configuration.
     ''' </summary>
-    Private Sub TmrMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TmrMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmrMain.Tick
         Try
             ' The timer is stopped while the cycle runs and restarted in Finally, so a slow cycle
             ' never overlaps the next tick. The restart happens even after Exit Sub or a swallowed
@@ -214,12 +214,13 @@ Partial Public Class FrmMain
                                 TreeView1.Nodes(0).Expand()
                                 TreeView1.SelectedNode = Me.TreeView1.Nodes(0).Nodes(0)
                         End Select
-                        ' Requests a read of the controller's stored configuration. WorkNum is 4
-                        ' for the N family and HAT560NBC, and 2 for all other models.
+                        ' Requests a read of the controller's stored configuration. WorkNum is 2
+                        ' for every model: for the N family step 3 must read the module settings
+                        ' first (step 5 waits for it, and step 1 drops a request still waiting).
                         Select Case SmartGen.Common.ContrMonitorName
                             Case "HAT520N", "HAT530N", "HAT560N", "HAT560NBC"
                                 SmartGen.Common.ComCmd.RConfig = True '直接读取控制器内的配置
-                                SmartGen.Common.WorkNum = 4
+                                SmartGen.Common.WorkNum = 2
                             Case Else
                                 SmartGen.Common.ComCmd.RConfig = True '直接读取控制器内的配置
                                 SmartGen.Common.WorkNum = 2
@@ -238,10 +239,10 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub 关于ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 关于ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关于ToolStripMenuItem.Click
         Frm_About.Show()
     End Sub
-    Private Sub 操作权限ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 操作权限ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 操作权限ToolStripMenuItem.Click
         If InPW.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
         ' The operation settings dialog opens only when the password dialog was not cancelled and
         ' OperatePower is above zero.
@@ -255,7 +256,7 @@ Partial Public Class FrmMain
     ''' After confirmation, rebuilds the default configuration for the model in InitValue(0). An
     ''' unlisted model leaves everything as it was.
     ''' </summary>
-    Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click, ToolStripSplitButton2.ButtonClick
         If MsgBox(Info(ParaSet.info_Text.新建), MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, Info(ParaSet.info_Text.警告)) = vbOK Then
             ' Each case closes the current form before building the new configuration tree.
             Select Case SmartGen.Common.InitValue(0)
@@ -313,7 +314,7 @@ Partial Public Class FrmMain
         End If
 
     End Sub
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click, OpenToolStripButton.Click
         Dim OpenF As New OpenFileDialog
         Dim ConfigName As String = ""
         Dim strid As String = ""
@@ -455,7 +456,7 @@ Partial Public Class FrmMain
             Exit Sub
         End If
     End Sub
-    Private Sub 保存SToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub 保存SToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 保存SToolStripMenuItem.Click, SaveToolStripButton.Click
         ' When SaveFile returns False for the shown path, the Save As handler runs with the same
         ' arguments.
         If SaveFile(ToolStripTextBox4.Text) = False Then

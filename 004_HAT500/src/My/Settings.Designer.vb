@@ -151,6 +151,18 @@ Namespace My
                 Me("StopBits") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("/dev/hidraw0")>  _
+        Public Property HidDevice() As String
+            Get
+                Return CType(Me("HidDevice"),String)
+            End Get
+            Set
+                Me("HidDevice") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
