@@ -1,66 +1,44 @@
 ''' <summary>替身 HAT560N 与 HAT520N（USB 链路）：配置、实时数据、线圈、时钟、校准块、16 条事件记录</summary>
-Public Class OldModelStandIns
-    Implements IDisposable
-    Public ReadOnly Hid560, Hid520, Log560 As String
-    Private ReadOnly Stops As New List(Of String)
-
+Public Class HAT560NStandIn
+    Inherits StandIn
     Public Sub New()
-        Hid560 = Start("HAT560N", "15=220" & vbLf & "102=1" & vbLf & "200=231" & vbLf & "c0=1" & vbLf & "300=&H2406" & vbLf & "301=&H0112" & vbLf &
-                       "302=&H3045" & vbLf & "420=1000" & vbLf & "e0=&H1010" & vbLf & "e320=&H2405" & vbLf & "e321=&H2008" & vbLf, Log560)
-        Hid520 = Start("HAT520N", "1001=7" & vbLf & "1601=3" & vbLf, Nothing)
+        MyBase.New("HAT560N", "15=220 102=1 200=231 c0=1 300=&H2406 301=&H0112 302=&H3045 420=1000 e0=&H1010 e320=&H2405 e321=&H2008")
     End Sub
+End Class
 
-    Private Function Start(ByVal model As String, ByVal regs As String, ByRef log As String) As String
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(root, "Controllers.sln"))
-            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
-        Loop
-        Dim file As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(file, regs)
-        Dim sh As String = IO.Path.Combine(root, "stubs/controller/start.sh")
-        Dim p As Process = Process.Start(New ProcessStartInfo("bash", sh & " " & model & " " & file) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Stops.Add(sh & " stop " & Text.RegularExpressions.Regex.Match(out, "stand-in (\d+)").Groups(1).Value)
-        log = Text.RegularExpressions.Regex.Match(out, "log:\s+(\S+)").Groups(1).Value
-        Return Text.RegularExpressions.Regex.Match(out, "HID device:\s+(\S+)").Groups(1).Value
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each s As String In Stops
-            Process.Start("bash", s).WaitForExit()
-        Next
+Public Class HAT520NStandIn
+    Inherits StandIn
+    Public Sub New()
+        MyBase.New("HAT520N", "1001=7 1601=3")
     End Sub
 End Class
 
 ''' <summary>
 ''' HAT500 的旧型号：主窗口（默认实例，不显示，故不启动定时器）建树、打开页面（页面放在测试显示的 MDI 窗口里），
-''' 测试代替定时器调用 MainF.HAT560_Main。弹出的模态窗口由 Answer 定时器回答（文件名，然后按确定；打印时取消）。
+''' 测试代替定时器调用 MainF.HAT560_Main。弹出的模态窗口填上文件名后按确定（打印时取消）。
 ''' </summary>
 Public Class HAT500OldModelsTests
-    Implements IClassFixture(Of OldModelStandIns), IDisposable
+    Implements IClassFixture(Of HAT560NStandIn), IClassFixture(Of HAT520NStandIn), IDisposable
 
-    Private ReadOnly Stub As OldModelStandIns
-    Private WithEvents Answer As New Timer With {.Interval = 100, .Enabled = True}
-    Private FileName As String, Accept As Boolean = True
+    Private ReadOnly Stub560 As HAT560NStandIn, Stub520 As HAT520NStandIn
+    Private ReadOnly Answer As New Dialogs(True)
     Private F As HAT500.FrmMain
     Private ReadOnly Mdi As New Form With {.IsMdiContainer = True}
 
-    Public Sub New(ByVal stub As OldModelStandIns)
-        Me.Stub = stub
+    Public Sub New(ByVal stub560 As HAT560NStandIn, ByVal stub520 As HAT520NStandIn)
+        Me.Stub560 = stub560
+        Me.Stub520 = stub520
     End Sub
 
     ''' <summary>新建该型号的配置（ModelInit：数组、树、第一页），经 USB 连到替身并识别型号</summary>
-    Private Sub Start(ByVal model As String, Optional ByVal hid As String = Nothing)
+    Private Sub Start(ByVal model As String, Optional ByVal stub As StandIn = Nothing)
         F = HAT500.My.MyProject.Forms.FrmMain
         Mdi.Show()
-        Common.Frm_MDI = Mdi : Common.TopLable = F.Label1 : Common.fr = Nothing
-        Common.InitValue(0) = model : Common.InitValue(1) = "0" : Common.InitValue(2) = "USB"
-        Common.OperatePower = 1 : Common.ComCmd = New Common.Cmd
+        ResetLink(Mdi, If(stub, Stub560))
+        Common.TopLable = F.Label1
+        Common.InitValue(0) = model : Common.InitValue(2) = "USB"
         F.ModelInit()
-        If hid Is Nothing Then Return
-        USB_HID.DevicePath = hid
-        Common.Com_Err = False
+        If stub Is Nothing Then Return
         HAT500.Common.OpenCom()
         HAT500.Common.ReadMoudleInfo()
         Assert.Equal(model, Common.ContrMonitorName)
@@ -72,25 +50,9 @@ Public Class HAT500OldModelsTests
         Mdi.Dispose()
     End Sub
 
-    Private Sub Answer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answer.Tick
-        For Each m As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
-            If FileName IsNot Nothing Then
-                For Each cb As ComboBox In m.Controls.OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                    cb.Text = FileName
-                Next
-            End If
-            If m.AcceptButton IsNot Nothing And Accept Then CType(m.AcceptButton, Button).PerformClick() Else m.Close()
-        Next
-    End Sub
-
     ''' <summary>代替 TmrMain 推进通讯循环，直到条件成立</summary>
     Private Shared Function Cycle(ByVal done As Func(Of Boolean)) As Boolean
-        Dim t As Date = Now.AddSeconds(30)
-        Do Until done() OrElse Now > t
-            HAT500.MainF.HAT560_Main()
-            Application.DoEvents()
-        Loop
-        Return done()
+        Return Until(done, AddressOf HAT500.MainF.HAT560_Main)
     End Function
 
     Private Function Select_(ByVal ParamArray path() As Integer) As Form
@@ -138,7 +100,7 @@ Public Class HAT500OldModelsTests
         F.SaveToolStripButton.PerformClick()
         Assert.Contains("额定电压=240", IO.File.ReadAllLines(file))
         Edit(Common.fr, 15).Text = "1"
-        FileName = file
+        Answer.FileName = file
         F.OpenToolStripButton.PerformClick()
         Assert.Equal(240US, HAT500.Define.IndataConfig(15))
         Assert.Equal("240", Edit(Select_(0, 1), 15).Text)
@@ -146,7 +108,7 @@ Public Class HAT500OldModelsTests
 
     <Fact>
     Public Sub ReadAndWriteTheConfigurationThroughTheCycle()
-        Start("HAT560N", Stub.Hid560)
+        Start("HAT560N", Stub560)
         Dim page As Form = Select_(0, 1)
         F.ToolStripButton1.PerformClick()                                     '读配置
         Assert.True(Cycle(Function() Not Common.ComCmd.RConfig))
@@ -156,24 +118,24 @@ Public Class HAT500OldModelsTests
         Edit(page, 15).Text = "231"
         F.ToolStripButton2.PerformClick()                                     '写配置（确认）
         Assert.True(Cycle(Function() Not Common.ComCmd.WConfig))
-        Assert.Contains("-06-00-0F-00-E7-", IO.File.ReadAllText(Stub.Log560))
+        Assert.Contains("-06-00-0F-00-E7-", Stub560.Frames())
     End Sub
 
     <Fact>
     Public Sub MonitorShowsLiveValuesAndSendsRemoteControl()
-        Start("HAT560N", Stub.Hid560)
+        Start("HAT560N", Stub560)
         Dim page As HAT500.Frm_实时 = Select_(1, 0)
         Assert.Equal("Frm_实时", page.Name)
         Assert.True(Cycle(Function() HAT500.Define.RealTimeData(0) = 231 And HAT500.Common.BitDataN(0, 0)))
         Assert.True(Cycle(Function() page.ListView1.Items(0).SubItems(1).Text = "231"))
         page.Button1.PerformClick()                                           '远控开机：线圈 0
         Assert.True(Cycle(Function() Common.ComCmd.RemoteControl = 0))
-        Assert.Contains("-05-00-00-FF-00-", IO.File.ReadAllText(Stub.Log560))
+        Assert.Contains("-05-00-00-FF-00-", Stub560.Frames())
     End Sub
 
     <Fact>
     Public Sub EventLogReadsEveryRecordAndClears()
-        Start("HAT560N", Stub.Hid560)
+        Start("HAT560N", Stub560)
         Dim page As HAT500.Frm_Event = Select_(1, 1)
         page.Button1.PerformClick()
         Assert.True(Cycle(Function() Not Common.ComCmd.ReadEventLog))
@@ -186,7 +148,7 @@ Public Class HAT500OldModelsTests
 
     <Fact>
     Public Sub ClockAndCalibrationAreReadAndWritten()
-        Start("HAT560N", Stub.Hid560)
+        Start("HAT560N", Stub560)
         Dim clock As HAT500.Frm_Adjust = Select_(2, 0)
         Assert.True(Cycle(Function() clock.Label1.Text = "2024/06/01 12:30:45"))
         clock.Button1.PerformClick()                                          '写入电脑时间
@@ -204,7 +166,7 @@ Public Class HAT500OldModelsTests
 
     <Fact>
     Public Sub HAT520NIsIdentifiedAndReadsItsBlocks()
-        Start("HAT520N", Stub.Hid520)
+        Start("HAT520N", Stub520)
         F.ToolStripButton1.PerformClick()
         Assert.True(Cycle(Function() Not Common.ComCmd.RConfig))
         Assert.Equal(7US, HAT500.Define.IndataConfig(HAT500.Define.PY_Timers + 1))
@@ -214,7 +176,7 @@ Public Class HAT500OldModelsTests
     <Fact>
     Public Sub PrintListsEveryNameWithItsValue()
         Start("HAT520N")
-        Accept = False
+        Answer.Accept = False
         F.打印PToolStripMenuItem.PerformClick()                               '打印对话框由 Answer 取消
         Assert.Equal("Controller Type=HAT520N", HAT500.PrintConfig.Lines(0))
         Assert.Equal(HAT500.Define.Config_Count + 1, HAT500.PrintConfig.Lines.Count)

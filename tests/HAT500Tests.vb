@@ -1,13 +1,12 @@
 ''' <summary>
 ''' HAT500 主程序：经主窗口 FrmMain 的默认实例（模块代码也经它访问）驱动各项工作；
-''' 控制器是替身 HAT553（USB 链路）。弹出的模态窗口由 Answer 定时器回答（口令、文件名，然后按确定）。
+''' 控制器是替身 HAT553（USB 链路）。弹出的模态窗口填上口令、文件名后按确定。
 ''' </summary>
 Public Class HAT500Tests
     Implements IClassFixture(Of HAT553StandIn), IDisposable
 
     Private ReadOnly Stub As HAT553StandIn
-    Private WithEvents Answer As Timer
-    Private FileName As String
+    Private ReadOnly Answer As New Dialogs(True, Sub(f) If TypeOf f Is HAT500.OperateSet Then CType(f, HAT500.OperateSet).TextBox1.Text = "1111") With {.Password = "8888"}
 
     Public Sub New(ByVal stub As HAT553StandIn)
         Me.Stub = stub
@@ -17,45 +16,21 @@ Public Class HAT500Tests
     Private Function Start(Optional ByVal model As String = "HAT553") As HAT500.FrmMain
         Dim s As HAT500.My.MySettings = HAT500.My.MySettings.Default
         s.ModName = model : s.Languange = "0" : s.COM = "USB" : s.HidDevice = Stub.Hid : s.Engineer = "8888"
+        ResetLink(Nothing, Stub)
         HAT500.Define.FirstConnect = True
         Common.ComData_Err = True                                             '程序开始时的链路状态
-        Answer = New Timer With {.Interval = 100, .Enabled = True}
         Dim f As HAT500.FrmMain = HAT500.My.MyProject.Forms.FrmMain
         f.Show()
         Return f
     End Function
 
-    ''' <summary>关掉主窗口和应答定时器，放开主窗口留在库里的界面引用（别的测试类共用）</summary>
+    ''' <summary>关掉主窗口和应答定时器</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.OfType(Of HAT500.FrmMain)().ToArray()
             f.Close()
         Next
-        If Answer IsNot Nothing Then Answer.Dispose()
-        Common.fr = Nothing : Common.Frm_MDI = Nothing : Common.MainTool = Nothing : Common.MainMenu = Nothing
-        Common.ProgressBar = Nothing : Common.TopLable = Nothing : Common.Tree = Nothing
+        Answer.Dispose()
     End Sub
-
-    Private Sub Answer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
-            If TypeOf f Is InPW Then f.Controls.OfType(Of TextBox)().First().Text = "8888"
-            If TypeOf f Is HAT500.OperateSet Then CType(f, HAT500.OperateSet).TextBox1.Text = "1111"
-            If FileName IsNot Nothing Then
-                For Each cb As ComboBox In f.Controls.OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                    cb.Text = FileName
-                Next
-            End If
-            If f.AcceptButton IsNot Nothing Then CType(f.AcceptButton, Button).PerformClick() Else f.Close()
-        Next
-    End Sub
-
-    Private Shared Function Until(ByVal done As Func(Of Boolean)) As Boolean
-        Dim t As Date = Now.AddSeconds(30)
-        Do Until done() OrElse Now > t
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        Loop
-        Return done()
-    End Function
 
     <Fact>
     Public Sub StartLinksToTheControllerAndReadsItsConfiguration()
@@ -129,15 +104,15 @@ Public Class HAT500Tests
         f.SaveToolStripButton.PerformClick()
         Assert.Equal("HAT553", HAT500.Common.LoadConfigsName(file))
         f.ToolStripTextBox4.Text = ""                                         '无文件名：另存为
-        FileName = IO.Path.GetTempFileName() & ".hgm"
+        Answer.FileName = IO.Path.GetTempFileName() & ".hgm"
         f.保存SToolStripMenuItem.PerformClick()
-        Assert.Equal("HAT553", HAT500.Common.LoadConfigsName(FileName))
+        Assert.Equal("HAT553", HAT500.Common.LoadConfigsName(Answer.FileName))
 
         f.HAT530PToolStripMenuItem.PerformClick()                             '新建另一型号
         Assert.IsType(Of HAT530P.HAT530P)(HAT500.Define.CurrentContr)
-        FileName = file
+        Answer.FileName = file
         f.OpenToolStripButton.PerformClick()
-        FileName = Nothing
+        Answer.FileName = Nothing
         Assert.IsType(Of HAT553.HAT553)(HAT500.Define.CurrentContr)
         Assert.Equal(77US, HAT553.Define_553.BigConfig_2400.ConfigList(1).IndataValue)
         Assert.Equal(file, f.ToolStripTextBox4.Text)

@@ -1,33 +1,8 @@
-''' <summary>
-''' 替身控制器 HAT530P（stubs/controller/start.sh），经 USB 链路连接：实时数据 5 一路 UAB = 381、8 一路 UA = 221。
-''' </summary>
+''' <summary>替身控制器 HAT530P：实时数据 5 一路 UAB = 381、8 一路 UA = 221</summary>
 Public Class HAT530PStandIn
-    Implements IDisposable
-    Public ReadOnly Hid As String
-    Private ReadOnly [Stop] As String
-
+    Inherits StandIn
     Public Sub New()
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(root, "Controllers.sln"))
-            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
-        Loop
-        Dim regs As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(regs, "5=381" & vbLf & "8=221" & vbLf)
-        Dim sh As String = IO.Path.Combine(root, "stubs/controller/start.sh")
-        Dim out As String = Run(sh & " HAT530P " & regs)
-        Hid = Text.RegularExpressions.Regex.Match(out, "HID device:\s+(\S+)").Groups(1).Value
-        [Stop] = sh & " stop " & Text.RegularExpressions.Regex.Match(out, "stand-in (\d+)").Groups(1).Value
-    End Sub
-
-    Private Shared Function Run(ByVal cmd As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("bash", cmd) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return out
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Run([Stop])
+        MyBase.New("HAT530P", "5=381 8=221")
     End Sub
 End Class
 
@@ -38,22 +13,11 @@ Public Class HAT530PTests
     Private ReadOnly Mdi As New Form With {.IsMdiContainer = True}
     Private ReadOnly Tree As New TreeView
     Private ReadOnly Contr As HAT530P.HAT530P
-    Private WithEvents Closer As New Timer With {.Interval = 100, .Enabled = True}
+    Private ReadOnly Closer As New Dialogs(False)                            '通讯循环弹出的提示框自动关掉
 
     Public Sub New(ByVal stub As HAT530PStandIn)
-        Common.Frm_MDI = Mdi
-        Common.TopLable = New Label
-        Common.ProgressBar = New ToolStripProgressBar
-        Common.fr = Nothing
-        Common.ComCmd = New Common.Cmd
-        Common.Com_Err = False
-        Common.ModAddr = 1
-        Common.OperatePower = 1
-        Common.Language = Common._Language.Chinese
+        ResetLink(Mdi, stub)
         Common.InitValue(0) = "HAT530P"
-        Common.InitValue(1) = "0"
-        Common.USB_Com = True
-        USB_HID.DevicePath = stub.Hid
         Mdi.Controls.Add(Tree)
         Contr = New HAT530P.HAT530P("HAT530P", True)
         AddHandler Tree.AfterSelect, Sub(s, e) Contr.TreeViewEvents(e)
@@ -62,14 +26,8 @@ Public Class HAT530PTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Closer.Dispose()
         Mdi.Close()
-    End Sub
-
-    ''' <summary>通讯循环弹出的提示框自动关掉</summary>
-    Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If f.Modal Then f.Close()
-        Next
     End Sub
 
     Private Sub Open(ByVal key As String)
@@ -83,16 +41,6 @@ Public Class HAT530PTests
             Contr.Main_Cycle()
             Application.DoEvents()
         Next
-    End Sub
-
-    Private Shared Function Find(Of T As Control)(ByVal name As String) As T
-        Return CType(Common.fr.Controls.Find(name, True)(0), T)
-    End Function
-
-    ''' <summary>页面定时器（500 ms）走一次</summary>
-    Private Shared Sub Pump()
-        Threading.Thread.Sleep(600)
-        Application.DoEvents()
     End Sub
 
     Private Shared Sub SetReg(ByVal addr As UShort, ByVal value As UShort)
@@ -143,6 +91,9 @@ Public Class HAT530PTests
         Common.ComCmd.RConfig = True
         Cycle(2, 1)
         Assert.Equal(220L, Find(Of UserControl.EditConfig_)("EditConfig_1").CValue)
+        Find(Of UserControl.EditConfig_)("EditConfig_1").CValue = 225      '改过的值经过模态对话框（Mono 借此切换 Enabled）仍在
+        MsgBox("")
+        Assert.Equal(225US, HAT530P.Define_530P.BigConfig_System.ConfigList(1).IndataValue)
         Open("模块设置")
         Assert.Equal(2, Find(Of ComboBox)("ComboBox3").SelectedIndex)   '互为备用
     End Sub
@@ -164,7 +115,7 @@ Public Class HAT530PTests
     Public Sub MonitorPageShowsLiveValues()
         Open("实时监控")
         Cycle(0, 2)
-        Pump()
+        Pump(1200)                                                         '页面定时器（500 ms）走两次
         Dim rows = Find(Of ListView)("ListView1").Items.Cast(Of ListViewItem)
         Assert.Equal("381V", rows.First(Function(r) r.Text = "一路UAB").SubItems(1).Text)
         Assert.Equal("221V", rows.First(Function(r) r.Text = "一路UA").SubItems(1).Text)
@@ -175,8 +126,9 @@ Public Class HAT530PTests
         SetReg(2006, 1006)
         Tree.Nodes.Add("数据校准", "数据校准")                              '主程序 Ctrl+J、Ctrl+Z
         Open("数据校准")
-        Cycle(0, 5)                                                        '实时数据与校准系数
-        Pump()
+        Common.WorkNum = 0                                                 '实时数据与校准系数
+        Assert.True(Until(Function() HAT530P.Define_530P.JZSJData(6) = 1006 And HAT530P.Define_530P.RealTimeData(5) = 381, AddressOf Contr.Main_Cycle))
+        Pump(1200)                                                         '页面定时器（500 ms）走两次
         Find(Of Button)("Button1").PerformClick()                          '一路 UAB：380 × 1006 / 381
         Cycle(0, 1)
         Assert.Equal(1003US, Reg(2006))

@@ -1,73 +1,29 @@
-''' <summary>
-''' 替身控制器（stubs/controller/start.sh），经 USB 链路（hidraw 方式的伪终端）连接，测试类共用一个。
-''' </summary>
+''' <summary>替身 HAT553：2000+7 额定电压 230，2400 开机延时 9；事件记录 2 条（第 1 条 A 电源合闸输出，第 2 条 B 电源合闸失败）</summary>
 Public Class HAT553StandIn
-    Implements IDisposable
-    Public ReadOnly Number, Hid, Log As String
-
+    Inherits StandIn
     Public Sub New()
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(root, "Controllers.sln"))
-            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
-        Loop
-        ' 2000+7 额定电压 230，2400 开机延时 9；事件记录 2 条（第 1 条 A 电源合闸输出，第 2 条 B 电源合闸失败）
-        Dim regs As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(regs, "2007=230" & vbLf & "2400=9" & vbLf & "10000=2" & vbLf & "10002=0" & vbLf & "10015=514" & vbLf)
-        Dim out As String = Run(IO.Path.Combine(root, "stubs/controller/start.sh") & " HAT553 " & regs)
-        Number = Text.RegularExpressions.Regex.Match(out, "stand-in (\d+)").Groups(1).Value
-        Hid = Text.RegularExpressions.Regex.Match(out, "HID device:\s+(\S+)").Groups(1).Value
-        Log = Text.RegularExpressions.Regex.Match(out, "log:\s+(\S+)").Groups(1).Value
-        Me.Stop = IO.Path.Combine(root, "stubs/controller/start.sh") & " stop " & Number
-    End Sub
-
-    Private ReadOnly [Stop] As String
-
-    Private Shared Function Run(ByVal cmd As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("bash", cmd) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return out
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Run([Stop])
+        MyBase.New("HAT553", "2007=230 2400=9 10000=2 10002=0 10015=514")
     End Sub
 End Class
 
-<Collection("HAT553")>
 Public Class HAT553Tests
-    Implements IClassFixture(Of HAT553StandIn)
+    Implements IClassFixture(Of HAT553StandIn), IDisposable
 
     Private ReadOnly Stub As HAT553StandIn
     Private ReadOnly Mdi As New Form With {.IsMdiContainer = True}
-    Private WithEvents Closer As New Timer With {.Interval = 100, .Enabled = True}
+    Private ReadOnly Closer As New Dialogs(False)                            '通讯循环弹出的提示框自动关掉
 
     ''' <summary>主程序设置的共用状态：MDI 主窗口、标题标签、进度条、USB 链路</summary>
     Public Sub New(ByVal stub As HAT553StandIn)
         Me.Stub = stub
-        Common.Frm_MDI = Mdi
-        Common.TopLable = New Label
-        Common.ProgressBar = New ToolStripProgressBar
-        Common.ToolStripLabel4 = New ToolStripLabel
-        Common.ToolStripTextBox4 = New ToolStripTextBox
-        Common.fr = Nothing
-        Common.ComCmd = New Common.Cmd
-        Common.WorkNum = 0
-        Common.Com_Err = False
-        Common.ModAddr = 1
-        Common.OperatePower = 1
+        ResetLink(Mdi, stub)
         Common.InitValue(0) = "HAT553"
-        Common.InitValue(1) = "0"
-        Common.USB_Com = True
-        USB_HID.DevicePath = stub.Hid
         Mdi.Show()
     End Sub
 
-    ''' <summary>通讯循环弹出的提示框自动关掉</summary>
-    Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If f.Modal Then f.Close()
-        Next
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Closer.Dispose()
+        Mdi.Close()
     End Sub
 
     ''' <summary>主定时器走 passes 步</summary>
@@ -78,22 +34,9 @@ Public Class HAT553Tests
         Next
     End Sub
 
-    ''' <summary>页面定时器（500 ms）跑几次</summary>
-    Private Shared Sub Pump(ByVal ms As Integer)
-        Dim t As Date = Now.AddMilliseconds(ms)
-        Do While Now < t
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     Private Shared Function Reg(ByVal addr As UShort) As UShort
         Assert.True(HAT553.Common_553.ReadWriteData(1, 3, addr, 1))
         Return HAT553.Define_553.InData(0)
-    End Function
-
-    Private Shared Function Find(Of T As Control)(ByVal name As String) As T
-        Return CType(Common.fr.Controls.Find(name, True)(0), T)
     End Function
 
     <Fact>
@@ -158,7 +101,7 @@ Public Class HAT553Tests
         Dim lbl As Label = Find(Of Label)("Label12")                     'A 电源合闸 → 线圈 15000
         lbl.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lbl, {EventArgs.Empty})
         Cycle(c, 1)
-        Assert.Contains("-05-3A-98-FF-00-", IO.File.ReadAllText(Stub.Log))
+        Assert.Contains("-05-3A-98-FF-00-", Stub.Frames())
         Common.fr.Close()
         Assert.False(Common.ComCmd.RMonitorConfig)
     End Sub
@@ -223,7 +166,7 @@ Public Class HAT553Tests
         Assert.Equal(0US, Reg(0))
         Assert.Equal(1US, Reg(10001))
         Assert.True(HAT553.Common_553.ReadWriteData(1, 6, 10001, 0))
-        Assert.DoesNotContain("-05-3A-97-", IO.File.ReadAllText(Stub.Log))
+        Assert.DoesNotContain("-05-3A-97-", Stub.Frames())
         Assert.Equal(0US, HAT553.Define_553.WriteModaddr)
     End Sub
 End Class

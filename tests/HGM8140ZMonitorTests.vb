@@ -1,36 +1,12 @@
-Imports HGM8140Z
-
 ''' <summary>
-''' 替身控制器 HGM8140Z（stubs/controller/start.sh），经 USB 链路连接：发电UA 231，发电机状态 9（正常运行），B相视在功率 77，
-''' 线圈 8（紧急停机）置位，口令 318，UA 校准系数 1000；事件记录 2 条；更多事件 1 条（超速报警停机，2 个数据快照）。
+''' 替身 HGM8140Z：发电UA 231，发电机状态 9（正常运行），B相视在功率 77，线圈 8（紧急停机）置位，口令 318，
+''' UA 校准系数 1000；事件记录 2 条；更多事件 1 条（超速报警停机，2 个数据快照）。
 ''' </summary>
 Public Class HGM8140ZMonitorStandIn
-    Implements IDisposable
-    Public ReadOnly Hid, [Stop] As String
-
+    Inherits StandIn
     Public Sub New()
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(root, "Controllers.sln"))
-            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
-        Loop
-        Dim regs As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(regs, String.Join(vbLf, "7=231", "34=9", "105=77", "c8=1", "1073=318", "1087=1000",
-            "10000=2", "10002=257", "10003=6149", "10004=1548", "10005=7725", "10007=6149", "10008=1800", "10009=1",
-            "20000=1", "20002=2", "20004=258", "20008=231", "20014=500", "20028=232", "20034=500") & vbLf)
-        Dim out As String = Run(IO.Path.Combine(root, "stubs/controller/start.sh") & " HGM8140Z " & regs)
-        Hid = Text.RegularExpressions.Regex.Match(out, "HID device:\s+(\S+)").Groups(1).Value
-        [Stop] = IO.Path.Combine(root, "stubs/controller/start.sh") & " stop " & Text.RegularExpressions.Regex.Match(out, "stand-in (\d+)").Groups(1).Value
-    End Sub
-
-    Private Shared Function Run(ByVal cmd As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("bash", cmd) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return out
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Run([Stop])
+        MyBase.New("HGM8140Z", "7=231 34=9 105=77 c8=1 1073=318 1087=1000 10000=2 10002=257 10003=6149 10004=1548 10005=7725 " &
+                   "10007=6149 10008=1800 10009=1 20000=1 20002=2 20004=258 20008=231 20014=500 20028=232 20034=500")
     End Sub
 End Class
 
@@ -40,47 +16,25 @@ Public Class HGM8140ZMonitorTests
 
     Private ReadOnly Mdi As New Form With {.IsMdiContainer = True, .Size = New Size(1200, 800)}
     Private ReadOnly Tree As New TreeView
-    Private WithEvents Closer As New Timer With {.Interval = 100, .Enabled = True}
+    Private ReadOnly Closer As New Dialogs(False)                            '通讯循环弹出的提示框自动关掉
     Private ReadOnly Contr As HGM8140Z.HGM8140Z
 
     Public Sub New(ByVal stub As HGM8140ZMonitorStandIn)
-        Common.Frm_MDI = Mdi
-        Common.TopLable = New Label
-        Common.ProgressBar = New ToolStripProgressBar
-        Common.fr = Nothing
-        Common.ComCmd = New Common.Cmd
-        Common.WorkNum = 0
-        Common.Com_Err = False
-        Common.Language = Common._Language.Chinese
-        Common.USB_Com = True
-        Common.ComStyle = Common._ComType.USB
-        USB_HID.DevicePath = stub.Hid
+        ResetLink(Mdi, stub)
         Mdi.Show()
         Contr = New HGM8140Z.HGM8140Z("HGM8140Z")
         Contr.LoadTree(Tree)
     End Sub
 
-    ''' <summary>关闭主窗口与页面，停下关提示框的定时器（否则它会关掉后面测试的对话框）</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        Closer.Enabled = False
+        Closer.Dispose()
         Mdi.Close()
-    End Sub
-
-    ''' <summary>关掉循环弹出的提示框</summary>
-    Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If f.Modal Then f.Close()
-        Next
     End Sub
 
     Private Function Open(ByVal key As String) As Form
         Contr.TreeViewEvents(New TreeViewEventArgs(If(Tree.Nodes.Find(key, True).LastOrDefault(), New TreeNode With {.Name = key})))
         Cycle(Function() Common.WorkNum > 1)      '循环已过复位（状态 1 清除一切请求），页面已显示
         Return Common.fr
-    End Function
-
-    Private Shared Function Find(Of T As Control)(ByVal name As String) As T
-        Return CType(Common.fr.Controls.Find(name, True)(0), T)
     End Function
 
     ''' <summary>表中各行第 col 列的值</summary>
@@ -95,13 +49,7 @@ Public Class HGM8140ZMonitorTests
 
     ''' <summary>跑通讯循环（页面定时器同时刷新），直到 done</summary>
     Private Sub Cycle(ByVal done As Func(Of Boolean))
-        Dim until As Date = Now.AddSeconds(30)
-        Do Until done()
-            If Now > until Then Assert.Fail("cycle")
-            Contr.Main_Cycle()
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
+        Assert.True(Until(done, AddressOf Contr.Main_Cycle), "cycle")
     End Sub
 
     <Fact>

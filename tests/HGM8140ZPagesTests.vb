@@ -2,6 +2,7 @@
 ''' 问题 12 的配置页：项目表页（HGM8140Z.Frm_ItemPage）、自定义主题页、曲线对话框，都从模块树打开。
 ''' </summary>
 Public Class HGM8140ZPagesTests
+    Implements IDisposable
     Private ReadOnly Mdi As New Form With {.IsMdiContainer = True}
     Private ReadOnly Tree As New TreeView
     Private ReadOnly Contr As HGM8140Z.HGM8140Z
@@ -14,6 +15,10 @@ Public Class HGM8140ZPagesTests
         Mdi.Show()
         Contr = New HGM8140Z.HGM8140Z("HGM8140Z")
         Contr.LoadTree(Tree)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Mdi.Close()
     End Sub
 
     Private Function Open(ByVal key As String) As Form

@@ -1,68 +1,30 @@
-Imports HGM8140Z
-
-''' <summary>
-''' 替身控制器 HGM8140（stubs/controller/start.sh），经 USB 链路连接：1021 极数 4，1073 口令 318，
-''' 2213 显示项 13 = 9，4000-4001 输入口1字符串 "A日"。
-''' </summary>
+''' <summary>替身 HGM8140：1021 极数 4，1073 口令 318，2213 显示项 13 = 9，4000-4001 输入口1字符串 "A日"</summary>
 Public Class HGM8140StandIn
-    Implements IDisposable
-    Public ReadOnly Hid, [Stop] As String
-
+    Inherits StandIn
     Public Sub New()
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(root, "Controllers.sln"))
-            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
-        Loop
-        Dim regs As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(regs, "1021=4" & vbLf & "1073=318" & vbLf & "2213=9" & vbLf & "4000=65" & vbLf & "4001=26085" & vbLf)
-        Dim out As String = Run(IO.Path.Combine(root, "stubs/controller/start.sh") & " HGM8140 " & regs)
-        Hid = Text.RegularExpressions.Regex.Match(out, "HID device:\s+(\S+)").Groups(1).Value
-        [Stop] = IO.Path.Combine(root, "stubs/controller/start.sh") & " stop " & Text.RegularExpressions.Regex.Match(out, "stand-in (\d+)").Groups(1).Value
-    End Sub
-
-    Private Shared Function Run(ByVal cmd As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("bash", cmd) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return out
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Run([Stop])
+        MyBase.New("HGM8140", "1021=4 1073=318 2213=9 4000=65 4001=26085")
     End Sub
 End Class
 
 Public Class HGM8140ZTests
-    Implements IClassFixture(Of HGM8140StandIn)
+    Implements IClassFixture(Of HGM8140StandIn), IDisposable
 
     Private ReadOnly Mdi As New Form With {.IsMdiContainer = True}
     Private ReadOnly Tree As New TreeView
-    Private WithEvents Closer As New Timer With {.Interval = 100, .Enabled = True}
+    Private ReadOnly Closer As New Dialogs(False)                            '通讯循环弹出的提示框自动关掉
     Private ReadOnly Contr As HGM8140Z.HGM8140Z
 
     ''' <summary>主程序 HGM9X00 设置的共用状态；页面由树的选中事件打开</summary>
     Public Sub New(ByVal stub As HGM8140StandIn)
-        Common.Frm_MDI = Mdi
-        Common.TopLable = New Label
-        Common.ProgressBar = New ToolStripProgressBar
-        Common.fr = Nothing
-        Common.ComCmd = New Common.Cmd
-        Common.WorkNum = 0
-        Common.Com_Err = False
-        Common.ModAddr = 1
-        Common.Language = Common._Language.Chinese
-        Common.USB_Com = True
-        Common.ComStyle = Common._ComType.USB
-        USB_HID.DevicePath = stub.Hid
+        ResetLink(Mdi, stub)
         Mdi.Show()
         Contr = New HGM8140Z.HGM8140Z("HGM8140")
         Contr.LoadTree(Tree)
     End Sub
 
-    Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If f.Modal Then f.Close()
-        Next
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Closer.Dispose()
+        Mdi.Close()
     End Sub
 
     Private Function Open(ByVal key As String) As Form
@@ -70,17 +32,8 @@ Public Class HGM8140ZTests
         Return Common.fr
     End Function
 
-    Private Shared Function Find(Of T As Control)(ByVal name As String) As T
-        Return CType(Common.fr.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Sub Cycle(ByVal done As Func(Of Boolean))
-        For i As Integer = 1 To 100
-            Contr.Main_Cycle()
-            Application.DoEvents()
-            If done() Then Return
-        Next
-        Assert.Fail("cycle")
+        Assert.True(Until(done, AddressOf Contr.Main_Cycle), "cycle")
     End Sub
 
     <Fact>
@@ -160,6 +113,7 @@ Public Class HGM8140ZTests
     <Fact>
     Public Sub ReadFillsThePageAndWriteSendsTheChangedWord()
         Open("Gens")
+        RealTimeData(Monitor.软件版本) = 0                                   '版本字未读
         Cycle(Function() Common.WorkNum = 2)
         Common.ComCmd.RConfig = True
         Cycle(Function() Not Common.ComCmd.RConfig)

@@ -1,33 +1,19 @@
 ''' <summary>
-''' 替身控制器 HGM8140Z（stubs/controller/start.sh）：USB 与 Modbus-TCP 链路，1021 极数 4。
+''' 替身 HGM8140Z（USB 与 Modbus-TCP 链路），1021 极数 4。
 ''' 主窗口（默认实例）只启动一次：确认退出会 End 整个进程；测试结束时停下它的定时器。
 ''' </summary>
 Public Class HGM9X00StandIn
-    Implements IDisposable
-    Public ReadOnly Hid, Log, [Stop] As String, Tcp As Integer
-
+    Inherits StandIn
     Public Sub New()
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until IO.File.Exists(IO.Path.Combine(root, "Controllers.sln"))
-            root = IO.Path.GetDirectoryName(root.TrimEnd("/"c))
-        Loop
-        Dim regs As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(regs, "1021=4" & vbLf)
-        Dim p As Process = Process.Start(New ProcessStartInfo("bash", IO.Path.Combine(root, "stubs/controller/start.sh") & " HGM8140Z " & regs) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Hid = Text.RegularExpressions.Regex.Match(out, "HID device:\s+(\S+)").Groups(1).Value
-        Tcp = CInt(Text.RegularExpressions.Regex.Match(out, "TCP:\s+\S+:(\d+)").Groups(1).Value)
-        Log = Text.RegularExpressions.Regex.Match(out, "log:\s+(\S+)").Groups(1).Value
-        [Stop] = IO.Path.Combine(root, "stubs/controller/start.sh") & " stop " & Text.RegularExpressions.Regex.Match(out, "stand-in (\d+)").Groups(1).Value
+        MyBase.New("HGM8140Z", "1021=4")
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         For Each f As HGM9X00.FrmMain In Application.OpenForms.OfType(Of HGM9X00.FrmMain)()
             f.TmrMain.Stop()
             f.TmrAlarm.Stop()
         Next
-        Process.Start("bash", [Stop]).WaitForExit()
+        MyBase.Dispose()
     End Sub
 End Class
 
@@ -35,10 +21,7 @@ Public Class HGM9X00Tests
     Implements IClassFixture(Of HGM9X00StandIn), IDisposable
 
     Private ReadOnly Stub As HGM9X00StandIn
-    Private WithEvents Answer As New Timer With {.Interval = 100, .Enabled = True}
-    Private FileName As String
-    Private CancelNext As Boolean
-    Private ReadOnly Seen As New List(Of String)
+    Private ReadOnly Answer As New Dialogs(True, Sub(f) If TypeOf f Is HGM9X00.OperateSet Then CType(f, HGM9X00.OperateSet).TextBox1.Text = "1111") With {.Password = "8888"}
 
     Public Sub New(ByVal stub As HGM9X00StandIn)
         Me.Stub = stub
@@ -48,38 +31,13 @@ Public Class HGM9X00Tests
         Answer.Dispose()
     End Sub
 
-    ''' <summary>模态窗口：口令 8888，文件名，然后按确定（CancelNext 时按取消）</summary>
-    Private Sub Answer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Answer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
-            Seen.Add(f.GetType().Name)
-            If TypeOf f Is InPW Then f.Controls.OfType(Of TextBox)().First().Text = "8888"
-            If TypeOf f Is HGM9X00.OperateSet Then CType(f, HGM9X00.OperateSet).TextBox1.Text = "1111"
-            If FileName IsNot Nothing Then
-                For Each cb As ComboBox In f.Controls.OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
-                    cb.Text = FileName
-                Next
-            End If
-            Dim b As IButtonControl = If(CancelNext, f.CancelButton, f.AcceptButton)
-            If b IsNot Nothing Then b.PerformClick() Else f.Close()
-        Next
-    End Sub
-
-    Private Shared Function Until(ByVal done As Func(Of Boolean)) As Boolean
-        Dim t As Date = Now.AddSeconds(30)
-        Do Until done() OrElse Now > t
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        Loop
-        Return done()
-    End Function
-
     ''' <summary>按保存的设置启动（Load → 控制器类 → 树 → 第一页），首次连接时的读配置提问按确定</summary>
     Private Function Start() As HGM9X00.FrmMain
         Dim f As HGM9X00.FrmMain = Application.OpenForms.OfType(Of HGM9X00.FrmMain)().FirstOrDefault()
         If f Is Nothing Then
             Dim s As HGM9X00.My.MySettings = HGM9X00.My.MySettings.Default
             s.ModName = "HGM8140Z" : s.Languange = "0" : s.COM = "USB" : s.HidDevice = Stub.Hid : s.TcpPort = Stub.Tcp : s.Engineer = "8888"
-            Common.fr = Nothing
+            ResetLink(Nothing, Stub)
             f = HGM9X00.My.MyProject.Forms.FrmMain
             f.Show()
             Assert.True(Until(Function() HGM9X00.Define.FirstConnect And Not Common.ComCmd.RConfig))
@@ -110,7 +68,7 @@ Public Class HGM9X00Tests
         f.ToolStripSplitButton1.SelectedItem = "USB"
         f.ToolStripSplitButton1.SelectedItem = "TCP/IP"
         Assert.True(Until(Function() f.ToolStripStatusLabel2.Text = "已连接 - HGM8140Z"))
-        Assert.Contains("-0B-00-00-00-06 > ", IO.File.ReadAllText(Stub.Log))  '功能码 11 经 TCP
+        Assert.Contains("-0B-00-00-00-06 > ", Stub.Frames())  '功能码 11 经 TCP
         f.ToolStripSplitButton1.SelectedItem = "USB"
         Assert.True(Common.USB_Com)
         f.ToolStripTextBox3.Text = "300"                                      '地址 1..254，其余为 1
@@ -127,7 +85,7 @@ Public Class HGM9X00Tests
         HGM8140Z.BigConfig_1000.ConfigList(21).IndataValue = 6
         f.ToolStripButton8.PerformClick()                                     '写配置（确认）
         Assert.True(Until(Function() Not Common.ComCmd.WConfig))
-        Assert.Contains("-06-03-FD-00-06-", IO.File.ReadAllText(Stub.Log))   '1021 写 6
+        Assert.Contains("-06-03-FD-00-06-", Stub.Frames())   '1021 写 6
         f.ToolStripProgressBar1.Visible = True
         Assert.True(f.Button1.Visible)
         f.Button1.PerformClick()                                              '取消（确认）
@@ -140,17 +98,17 @@ Public Class HGM9X00Tests
         f.HGM8140ToolStripMenuItem1.PerformClick()                            '新建 HGM8140（确认）
         Assert.Equal("HGM8140", HGM9X00.Define.InitValue(0))
         Assert.StartsWith("HGM8140  V", f.Text)
-        FileName = IO.Path.GetTempFileName() & ".hgm"
+        Answer.FileName = IO.Path.GetTempFileName() & ".hgm"
         f.另存为ToolStripMenuItem.PerformClick()
-        Assert.Contains("<ConName>HGM8140</ConName>", IO.File.ReadAllText(FileName))
-        IO.File.Delete(FileName)
+        Assert.Contains("<ConName>HGM8140</ConName>", IO.File.ReadAllText(Answer.FileName))
+        IO.File.Delete(Answer.FileName)
         f.SaveToolStripButton.PerformClick()                                  '保存到同一文件
-        Assert.True(IO.File.Exists(FileName))
+        Assert.True(IO.File.Exists(Answer.FileName))
         f.HGM8140ZToolStripMenuItem.PerformClick()
         Assert.IsType(Of HGM8140Z.HGM8140Z)(HGM9X00.Define.CurrentContr)
         Assert.Equal("HGM8140Z", Common.ContrConfigName)
         f.OpenToolStripButton.PerformClick()
-        FileName = Nothing
+        Answer.FileName = Nothing
         Assert.Equal("HGM8140", Common.ContrConfigName)
         Assert.StartsWith("HGM8140  V", f.Text)
     End Sub
@@ -159,10 +117,10 @@ Public Class HGM9X00Tests
     Public Sub OldTextConfigurationIsConvertedToHgm()
         Dim f As HGM9X00.FrmMain = Start()
         Dim dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
-        FileName = IO.Path.Combine(dir, "old.hgm")
-        IO.File.WriteAllText(FileName, "HGM6100U00" & String.Concat(Enumerable.Range(0, 170).Select(Function(i) If(i = 21, "    8", "    0"))))
+        Answer.FileName = IO.Path.Combine(dir, "old.hgm")
+        IO.File.WriteAllText(Answer.FileName, "HGM6100U00" & String.Concat(Enumerable.Range(0, 170).Select(Function(i) If(i = 21, "    8", "    0"))))
         f.HGM6110NNCCANToolStripMenuItem1.PerformClick()
-        FileName = Nothing
+        Answer.FileName = Nothing
         Assert.Contains("<N0022 Value=""8"" />", IO.File.ReadAllText(IO.Path.Combine(dir, "old_1.hgm")))
     End Sub
 
@@ -201,7 +159,7 @@ Public Class HGM9X00Tests
         Dim f As HGM9X00.FrmMain = Start()
         f.AboutToolStripMenuItem.PerformClick()
         f.在线更新ToolStripMenuItem.PerformClick()
-        Assert.Equal({"Frm_About", "Frm_UpDate"}, Seen.Distinct().ToArray())
+        Assert.Equal({"Frm_About", "Frm_UpDate"}, Answer.Seen.Distinct().ToArray())
         Common.OperatePower = 0
         f.操作权限ToolStripMenuItem.PerformClick()                           '工程师口令，再改技术员1 口令
         Assert.Equal("1111", Common.OperatePW(0, 0))
@@ -212,9 +170,9 @@ Public Class HGM9X00Tests
         pin.Invoke(f, {Nothing, Nothing})
         Assert.True(f.Panel1.Visible)
 
-        CancelNext = True                                                     '退出：设置已保存，不确认（确认会 End 测试进程）
+        Answer.Accept = False                                                    '退出：设置已保存，不确认（确认会 End 测试进程）
         f.ExitToolStripMenuItem.PerformClick()
-        CancelNext = False
+        Answer.Accept = True
         Assert.False(f.IsDisposed)
         Dim s As HGM9X00.My.MySettings = HGM9X00.My.MySettings.Default
         s.Reload()

@@ -1,8 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
-
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class SmartGenTests
 
     <Fact>

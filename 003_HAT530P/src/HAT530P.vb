@@ -246,6 +246,7 @@ Public Class HAT530P
             Common.ReadValueFlag = True
             Common.fr.Enabled = False
             Common.fr.Enabled = True
+            Common.ReadValueFlag = False
 
             Return True
         Catch ex As Exception

@@ -182,6 +182,7 @@ Public Class HAT553
                 Common.fr.Enabled = False
                 Common.fr.Enabled = True
             End If
+            Common.ReadValueFlag = False
             Return True
         Catch ex As Exception
             Return False

@@ -60,6 +60,8 @@ Public Class Frm_curve
         If Not CurveDefine.Curve_User Then
             CurveDefine.Curve_Index = 1
         End If
+        ' Mono 在对话框关闭时切换页面的 Enabled，页面随即按下拉框写回，所以先选中曲线
+        If TypeOf fr Is Frm_TemperatureSensor Then CType(fr, Frm_TemperatureSensor).ComboBox1.SelectedIndex = CurveDefine.Curve_Index
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 End Class

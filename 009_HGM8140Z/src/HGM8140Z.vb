@@ -435,6 +435,7 @@ Public Class HGM8140Z
             ReadValueFlag = True
             fr.Enabled = False
             fr.Enabled = True
+            ReadValueFlag = False
 
             Return True
 
@@ -491,6 +492,7 @@ Public Class HGM8140Z
             ReadValueFlag = True
             fr.Enabled = False
             fr.Enabled = True
+            ReadValueFlag = False
 
             Dim tempstring As String
             ' This drops the last four characters, which assumes a dot and three-letter extension:

@@ -262,13 +262,19 @@ Public Class Common
         OnUI(Sub() Frm_MDI.Text = name & "   V" & Application.ProductVersion)
     End Sub
 
-    ''' <summary>让打开的页面重新读取或写回数值（页面在 Enabled 变化时按 ReadValueFlag 处理）</summary>
+    ''' <summary>
+    ''' 让打开的页面重新读取或写回数值（页面在 Enabled 变化时按 ReadValueFlag 处理）。
+    ''' ReadValueFlag 只在这次切换中有效（同 009 读配置）：Mono 打开模态对话框时也切换各窗口的 Enabled，
+    ''' 标志留为 True 会把用户改过的值重新读回。
+    ''' </summary>
     Public Shared Sub FromRefresh()
-        If fr Is Nothing OrElse fr.IsDisposed Then Return
-        OnUI(Sub()
-                 fr.Enabled = False
-                 fr.Enabled = True
-             End Sub)
+        If fr IsNot Nothing AndAlso Not fr.IsDisposed Then
+            OnUI(Sub()
+                     fr.Enabled = False
+                     fr.Enabled = True
+                 End Sub)
+        End If
+        ReadValueFlag = False
     End Sub
 
     Public Shared Sub UI_Set_fr_From()

@@ -35,6 +35,7 @@ Public Class USB_HID
         Dim fs As FileStream = CType(ar.AsyncState, FileStream)
         Try
             Dim n As Integer = fs.EndRead(ar)
+            If n = 0 Then Throw New EndOfStreamException()    '设备已拔出
             SyncLock received
                 For i As Integer = 0 To n - 1
                     received.Add(readBuf(i))
