@@ -1,4 +1,3 @@
-Imports System.Threading
 ''' <summary>
 ''' HAT530P 通讯主循环：每调用一次执行一步。主程序读配置时置 WorkNum = 2（下一步为 3 读取），
 ''' 写配置时置 WorkNum = 3（下一步为 4 写入）。
@@ -37,7 +36,7 @@ Public Module WorkMain_530P
                     ProgressBarShow(10)
                     If BigConfig_Timers.ReadConfig() AndAlso BigConfig_System.ReadConfig() AndAlso BigConfig_Module.ReadConfig() Then
                         ProgressBarShow(100)
-                        Thread.Sleep(300)
+                        Threading.Thread.Sleep(300)
                         ReadValueFlag = True
                         FromRefresh()
                         ProgressBarShow(-1)

@@ -93,15 +93,13 @@ Err:
     End Function
 
     ''' <summary>
-    ''' 读取所连控制器的型号（功能码 11，6 个字：字 0 型号代码，字 1 版本），
+    ''' 读取所连控制器的型号（功能码 11，6 个字：字 0 型号代码，字 1 版本；经模块的通讯函数，串口、USB、TCP/IP 都可），
     ''' 写入 CurrentMonitorModuleName；认出型号时返回 True
     ''' </summary>
     Public Function ReadMoudleInfo() As Boolean
-        Dim info() As UShort = ReadIdentity()
-        SmartGen.Common.ComData_Err = info Is Nothing
         CurrentMonitorModuleName = "XXX"
-        If info Is Nothing Then Return False
-        Select Case info(0)
+        If Not HGM8140Z.Common_6100N.ReadWriteData(SmartGen.Common.ModAddr, 11, 0, 6, 17) Then Return False
+        Select Case HGM8140Z.Define_6100N.InData(0)
             Case &H8140 : CurrentMonitorModuleName = "HGM8140"
             Case &H8141 : CurrentMonitorModuleName = "HGM8140M"
             Case &H8142 : CurrentMonitorModuleName = "HGM8140D"
@@ -110,73 +108,8 @@ Err:
             Case &H814C : CurrentMonitorModuleName = "HGM8140ZD"
             Case Else : Return False
         End Select
-        CurrentMonitorModuleVer = CStr(info(1))
+        CurrentMonitorModuleVer = CStr(HGM8140Z.Define_6100N.InData(1))
         Return True
-    End Function
-
-    ''' <summary>
-    ''' 发送功能码 11 的请求（串口、USB 为 RTU 帧，TCP/IP 经库的 TCPClient），1 秒内收到 6 个字时返回它们，否则返回 Nothing
-    ''' </summary>
-    Private Function ReadIdentity() As UShort()
-        Dim data() As Byte
-        Dim timeout As Date = Now.AddSeconds(1)
-        Try
-            If SmartGen.Common.ComStyle = SmartGen.Common._ComType.Ethernet Then
-                Dim tcp As ModbusTcpClient = SmartGen.Common.TCPClient
-                If tcp Is Nothing OrElse Not tcp.Connected Then Return Nothing
-                tcp.WriteAsyncData(0, 6, 11, SmartGen.Common.ModAddr)
-                Do Until tcp.ReadSuccess Or Now > timeout
-                    Application.DoEvents()
-                Loop
-                If Not tcp.ReadSuccess Then Return Nothing
-                data = tcp.ReadData
-            Else
-                Dim frame() As Byte = {SmartGen.Common.ModAddr, 11, 0, 0, 0, 6, 0, 0}
-                Dim reply(16) As Byte
-                If SmartGen.Common.USB_Com Then
-                    'USB 的地址字节为 1..255 循环的验证码
-                    SmartGen.Common.YzCode = SmartGen.Common.YzCode Mod 255 + 1
-                    frame(0) = SmartGen.Common.YzCode
-                End If
-                SmartGen.Common.CRCH = &HFF
-                SmartGen.Common.CRCL = &HFF
-                For i As Integer = 0 To 5
-                    SmartGen.Common.Calc_CRC(frame(i))
-                Next
-                frame(6) = SmartGen.Common.CRCL
-                frame(7) = SmartGen.Common.CRCH
-                If SmartGen.Common.USB_Com Then
-                    If SmartGen.USB_HID.WriteReport(frame) = 0 Then Return Nothing
-                    Do Until SmartGen.USB_HID.ReadReport(reply)
-                        If Now > timeout Then Return Nothing
-                        Application.DoEvents()
-                    Loop
-                Else
-                    If Not COM.IsOpen Then Return Nothing
-                    COM.DiscardInBuffer()
-                    COM.Write(frame, 0, 8)
-                    Do Until COM.BytesToRead >= reply.Length
-                        If Now > timeout Then Return Nothing
-                        Application.DoEvents()
-                    Loop
-                    COM.Read(reply, 0, reply.Length)
-                End If
-                SmartGen.Common.CRCH = &HFF
-                SmartGen.Common.CRCL = &HFF
-                For i As Integer = 0 To reply.Length - 3
-                    SmartGen.Common.Calc_CRC(reply(i))
-                Next
-                If reply(1) <> 11 Or reply(15) <> SmartGen.Common.CRCL Or reply(16) <> SmartGen.Common.CRCH Then Return Nothing
-                data = reply.Skip(3).Take(12).ToArray()
-            End If
-            Dim words(5) As UShort
-            For i As Integer = 0 To 5
-                words(i) = CUShort(data(2 * i)) << 8 Or data(2 * i + 1)
-            Next
-            Return words
-        Catch ex As Exception
-            Return Nothing
-        End Try
     End Function
 
     ''' <summary>

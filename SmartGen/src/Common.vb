@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.IO.Ports
-
 ''' <summary>
 ''' 控制器模块的基类，以及主程序和各模块共用的通讯状态、界面登记和工具函数。
 ''' 主程序设置当前控制器（CurrentContr），由定时器调用 Main_Cycle 推进通讯步骤。

@@ -1,5 +1,3 @@
-Imports System.Net.Sockets
-
 ''' <summary>
 ''' Modbus-TCP 客户端：发送一帧请求（MBAP 头 + 功能码 + 起始地址 + 数量/数值），
 ''' 后台接收应答，成功后 ReadSuccess = True，ReadData 只含数据字节（无头、无校验）。

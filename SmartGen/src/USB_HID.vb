@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' USB-HID 通讯：每个 Modbus 帧作为一个报告写入 HID 设备（hidraw 方式的设备路径），
 ''' 应答整帧作为报告读回。设备路径由主程序的设置给出（DevicePath）。

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' 选择传感器曲线：从已存曲线（程序目录下 Curves.txt，每行 名称;X,Y;…8 点）中选一条或直接输入 8 个点，
 ''' 确定后写入 Common.selectCurve.PointXY。"保存" 以名称存下当前 8 个点。
