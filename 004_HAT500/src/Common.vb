@@ -1511,8 +1511,7 @@ EndErr:
             SmartGen.Common.debugPrint("切换了_StopBits @@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@@")
         End If
 
-        ' A 5-byte exception reply fails the length/CRC check, so a refusal is seen only in Return_FunNum.
-        If ReadWriteData(ModAddr, 11, 0, 6) = False AndAlso Return_FunNum <> &H8B01 Then
+        If ReadWriteData(ModAddr, 11, 0, 6) = False Then
             ContrMonitorName = "XXX"
             ' A failed identify toggles the stop bits between 1 and 2, so the next attempt tries
             ' the other setting.

@@ -61,12 +61,13 @@ Public Class USB_HID
         End Try
     End Function
 
-    ''' <summary>应答已完整到达时复制到 report 并返回 True</summary>
+    ''' <summary>应答已完整到达时复制到 report 并返回 True；异常应答（功能码 | &amp;H80）5 个字节即完整</summary>
     Public Shared Function ReadReport(ByVal report() As Byte) As Boolean
         SyncLock received
-            If received.Count < report.Length Then Return False
-            received.CopyTo(0, report, 0, report.Length)
-            received.RemoveRange(0, report.Length)
+            Dim n As Integer = If(received.Count >= 5 AndAlso (received(1) And &H80) <> 0, 5, report.Length)
+            If received.Count < n Then Return False
+            received.CopyTo(0, report, 0, Math.Min(n, report.Length))
+            received.RemoveRange(0, n)
         End SyncLock
         Return True
     End Function

@@ -1,6 +1,6 @@
 ' Stand-in for the controller (控制器替身)：不是控制器本身，只是一个模拟的 Modbus 从站，
 ' 让两个程序的串口、USB（hidraw 方式）和 Modbus-TCP 通讯在没有控制器的机器上能运行。
-' 寄存器表放在内存里：写入改变它，读取返回它。由 start.sh 启动，说明见 README-section.md。
+' 寄存器表放在内存里：写入改变它，读取返回它。由 start.sh 启动，说明见 README.md 的 “Controller stand-in” 一节。
 Module Program
     ' 寄存器表：键 = 区号 << 16 Or 地址
     Const 保持寄存器 As Integer = 0, 线圈 As Integer = 1, 模块信息 As Integer = 2, 事件记录 As Integer = 3
@@ -215,12 +215,6 @@ Module Program
             Dim count As Integer = CInt(req(4)) << 8 Or req(5)
             Dim pdu() As Byte = Answer(fun, CInt(req(2)) << 8 Or req(3), count)
             r.AddRange(pdu)
-            '异常应答也补足到正常应答的长度：004 ReadWriteData 只在收满 5 + 2n 字节时核对 CRC
-            If fun = 11 Then
-                While r.Count < 3 + 2 * count
-                    r.Add(0)
-                End While
-            End If
         End If
         Dim crc As Integer = Crc16(r, r.Count)
         r.Add(CByte(crc And &HFF))
