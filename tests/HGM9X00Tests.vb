@@ -119,9 +119,12 @@ Public Class HGM9X00Tests
         Dim dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
         Answer.FileName = IO.Path.Combine(dir, "old.hgm")
         IO.File.WriteAllText(Answer.FileName, "HGM6100U00" & String.Concat(Enumerable.Range(0, 170).Select(Function(i) If(i = 21, "    8", "    0"))))
+        Dim name As String = Common.ContrConfigName, poles As UShort = HGM8140Z.BigConfig_1000.ConfigList(21).IndataValue
         f.HGM6110NNCCANToolStripMenuItem1.PerformClick()
         Answer.FileName = Nothing
         Assert.Contains("<N0022 Value=""8"" />", IO.File.ReadAllText(IO.Path.Combine(dir, "old_1.hgm")))
+        Assert.Equal(name, Common.ContrConfigName)                            '打开的配置不变
+        Assert.Equal(poles, HGM8140Z.BigConfig_1000.ConfigList(21).IndataValue)
     End Sub
 
     <Fact>

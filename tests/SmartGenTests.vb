@@ -38,7 +38,7 @@ Public Class SmartGenTests
     End Sub
 
     <Fact>
-    Public Sub TcpClientFramesRequestAndTakesDataBytes()
+    Public Sub TcpClientTakesTheReplyToTheRequestAfterOneThatTimedOut()
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Dim port As Integer = CType(listener.LocalEndpoint, IPEndPoint).Port
@@ -46,10 +46,12 @@ Public Class SmartGenTests
         Dim server = Task.Run(Sub()
                                   Using peer As TcpClient = listener.AcceptTcpClient()
                                       Dim s = peer.GetStream()
-                                      Dim got As Integer = 0
-                                      While got < 12
-                                          got += s.Read(request, got, 12 - got)
-                                      End While
+                                      For n As Integer = 1 To 2                  '第一个请求不应答
+                                          Dim got As Integer = 0
+                                          While got < 12
+                                              got += s.Read(request, got, 12 - got)
+                                          End While
+                                      Next
                                       ' 应答：2 个寄存器 0x0102, 0x0304
                                       Dim answer() As Byte = {request(0), request(1), 0, 0, 0, 7, request(6), 3, 4, 1, 2, 3, 4}
                                       s.Write(answer, 0, answer.Length)
@@ -58,6 +60,8 @@ Public Class SmartGenTests
                               End Sub)
         Dim client As New ModbusTcpClient("127.0.0.1", port)
         Assert.True(client.Connected)
+        client.WriteAsyncData(1000, 2, 3, 5)
+        Threading.Thread.Sleep(300)
         client.WriteAsyncData(1000, 2, 3, 5)
         Dim until As Date = Now.AddSeconds(5)
         While Not client.ReadSuccess AndAlso Now < until

@@ -53,7 +53,9 @@ Public Class UserControlTests
             Dim b3 As TextBox = ip.Controls.Find("TextBox3", True)(0)
             b4.Focus() : b3.Focus()
             Assert.Equal(0, raised)
-            b4.Focus() : b4.Text = "7" : b3.Focus()
+            b4.Focus() : b4.Text = "7"                                      '最后一个框键入即发生，离开不再发生
+            Assert.Equal(1, raised)
+            b3.Focus()
             Assert.Equal(1, raised)
             Assert.Equal("192.168.255.7", ip.IpAddress)
         End Using

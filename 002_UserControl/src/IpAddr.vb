@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class IpAddr
 
-    '用户改动地址后离开文本框时发生
+    '用户改动地址后离开文本框、或在最后一个框中键入时发生
     Public Event IpAddr_ValueChange As EventHandler
 
     '进入文本框时的地址，离开时比较
@@ -72,6 +72,13 @@ Public Class IpAddr
         '显示规整后的值(如 300 显示为 255)
         SetAddr(sender, GetAddr(sender))
         If IpAddress <> oldAddress Then RaiseEvent IpAddr_ValueChange(Me, e)
+    End Sub
+
+    '最后一个框键入时就发生：离开它多半是点工具栏，不一定有 Leave
+    Private Sub TextBox4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
+        If Not TextBox4.Focused OrElse IpAddress = oldAddress Then Return
+        oldAddress = IpAddress
+        RaiseEvent IpAddr_ValueChange(Me, e)
     End Sub
 
 End Class

@@ -473,10 +473,8 @@ Partial Public Class FrmMain
                 MsgBox(Common.Info(ParaSet.info_Text.文件类型错误), MsgBoxStyle.Exclamation, Common.Info(ParaSet.info_Text.提示))
                 Exit Sub
             Else
-                ' The converter is created with the model name "HGM8140" and True. Success is
-                ' reported only from the Boolean that ConvertConfigFile returns.
-                Dim CurrentContr = New HGM8140Z.HGM8140Z("HGM8140", True)
-                Dim result As Boolean = CurrentContr.ConvertConfigFile(Path, Content)
+                ' Success is reported only from the Boolean that ConvertConfigFile returns.
+                Dim result As Boolean = ConvertKeepingOpenFile(Path, Content)
                 If result Then
                     MsgBox(Common.Info(ParaSet.info_Text.文件保存成功), MsgBoxStyle.Exclamation, Common.Info(ParaSet.info_Text.提示))
                 Else
@@ -506,8 +504,7 @@ Partial Public Class FrmMain
                 MsgBox(Common.Info(ParaSet.info_Text.文件类型错误), MsgBoxStyle.Exclamation, Common.Info(ParaSet.info_Text.提示))
                 Exit Sub
             Else
-                Dim CurrentContr = New HGM8140Z.HGM8140Z("HGM8140", True)
-                Dim result As Boolean = CurrentContr.ConvertConfigFile(Path, Content)
+                Dim result As Boolean = ConvertKeepingOpenFile(Path, Content)
                 If result Then
                     MsgBox(Common.Info(ParaSet.info_Text.文件保存成功), MsgBoxStyle.Exclamation, Common.Info(ParaSet.info_Text.提示))
                 Else
@@ -517,6 +514,25 @@ Partial Public Class FrmMain
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' The converter is created with the model name "HGM8140" and True, which resets the shared
+    ''' tables and names the open file lives in. The open file is kept in a temporary file, loaded
+    ''' back after the conversion, and its page is opened again on the restored tables.
+    ''' </summary>
+    Private Function ConvertKeepingOpenFile(ByVal Path As String, ByVal Content As String) As Boolean
+        Dim openFile As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName() & ".hgm")
+        Dim names() As String = {SmartGen.Common.ContrConfigName, SmartGen.Common.ContrMonitorName}
+        Define.CurrentContr.SaveFile(openFile)
+        Dim CurrentContr = New HGM8140Z.HGM8140Z("HGM8140", True)
+        Dim result As Boolean = CurrentContr.ConvertConfigFile(Path, Content)
+        SmartGen.Common.ContrConfigName = names(0)
+        SmartGen.Common.ContrMonitorName = names(1)
+        Define.CurrentContr.LoadFile(openFile)
+        IO.File.Delete(openFile)
+        Define.CurrentContr.TreeViewEvents(New TreeViewEventArgs(TreeView1.SelectedNode))
+        Return result
+    End Function
 
     Private Sub HGM410NToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles HGM410NToolStripMenuItem.Click
 

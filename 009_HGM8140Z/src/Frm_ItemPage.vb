@@ -44,7 +44,7 @@ Public Class Frm_ItemPage
         For i As Integer = First To Last
             Dim m As Config = Block.ConfigList(i)
             If Str_C Is Nothing Then
-                Dim n As New NumericUpDown With {.Maximum = UShort.MaxValue, .Width = 100}
+                Dim n As New NumberBox With {.Maximum = UShort.MaxValue, .Width = 100}
                 AddRow([Enum].GetName(Names, i), n, Sub() n.Value = m.IndataValue, Sub() m.IndataValue = CUShort(n.Value))
             Else
                 Dim c As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = 160}

@@ -28,7 +28,7 @@ Public Class Frm_UserPage_HGM6100N
         For p As Integer = 0 To PageCount - 1
             Dim m As New DefinePage_HGM6100N With {.Size = New Size(410, 24)}
             For k As Integer = 0 To 4
-                Words(p * 5 + k) = New NumericUpDown With {.Maximum = UShort.MaxValue, .Width = 66, .Location = New Point(36 + k * 72, 0)}
+                Words(p * 5 + k) = New NumberBox With {.Maximum = UShort.MaxValue, .Width = 66, .Location = New Point(36 + k * 72, 0)}
                 AddHandler Words(p * 5 + k).ValueChanged, AddressOf Word_ValueChanged
                 m.Controls.Add(Words(p * 5 + k))
             Next

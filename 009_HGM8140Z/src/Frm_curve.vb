@@ -15,8 +15,8 @@ Public Class Frm_curve
         End If
         For i As Integer = 0 To 7
             Me.Controls.Add(New Label With {.Text = CStr(i + 1), .Location = New Point(12, 34 + i * 28), .AutoSize = True})
-            PointX(i) = New NumericUpDown With {.DecimalPlaces = 1, .Maximum = 6553.5D, .Location = New Point(40, 30 + i * 28), .Width = 90}
-            PointY(i) = New NumericUpDown With {.Maximum = UShort.MaxValue, .Location = New Point(140, 30 + i * 28), .Width = 90}
+            PointX(i) = New NumberBox With {.DecimalPlaces = 1, .Maximum = 6553.5D, .Location = New Point(40, 30 + i * 28), .Width = 90}
+            PointY(i) = New NumberBox With {.Maximum = UShort.MaxValue, .Location = New Point(140, 30 + i * 28), .Width = 90}
             ' 内置温度曲线（下标 2-8）显示曲线表中的点，即页面写回时会用的点
             If CurveDefine.Sensor_Type = _Sensor_Type.温度 And CurveDefine.Curve_Index >= 2 And CurveDefine.Curve_Index <= 8 Then
                 PointX(i).Value = CDec(Val(Mid(Edit_TemIn_Curve(0, CurveDefine.Curve_Index), 1 + i * 5, 5)))

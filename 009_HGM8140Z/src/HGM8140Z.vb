@@ -288,7 +288,8 @@ Public Class HGM8140Z
                 fr = New Frm_MasterAndSlaver()
         End Select
 
-        If fr Is Nothing Then Return
+        ' A node that opens no page (the HGM9xxx trees) leaves fr on the page just closed.
+        If fr Is Nothing OrElse fr.IsDisposed Then Return
         fr.Text = e.Node.Text
         fr.AutoScroll = True
         ' The page is hosted as a maximized MDI child without a control box, so it can only be

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Modbus-TCP 客户端：发送一帧请求（MBAP 头 + 功能码 + 起始地址 + 数量/数值），
-''' 后台接收应答，成功后 ReadSuccess = True，ReadData 只含数据字节（无头、无校验）。
+''' 连接上的一个后台读者接收应答，应答属于最新的请求时 ReadSuccess = True，ReadData 只含数据字节（无头、无校验）。
 ''' </summary>
 Public Class ModbusTcpClient
     Private ReadOnly client As New TcpClient
@@ -13,7 +13,11 @@ Public Class ModbusTcpClient
 
     Public Sub New(ByVal host As String, ByVal port As Integer)
         Try
-            If client.ConnectAsync(host, port).Wait(2000) Then stream = client.GetStream()
+            If client.ConnectAsync(host, port).Wait(2000) Then
+                stream = client.GetStream()
+                Dim s As NetworkStream = stream
+                Task.Run(Sub() Receive(s))
+            End If
         Catch ex As Exception
             Common.debugPrint("ModbusTcpClient " & ex.Message)
         End Try
@@ -40,26 +44,26 @@ Public Class ModbusTcpClient
                                CByte(start >> 8), CByte(start And &HFF), CByte(count >> 8), CByte(count And &HFF)}
         Try
             stream.Write(frame, 0, frame.Length)
-            Dim s As NetworkStream = stream
-            Dim id As UShort = transaction
-            Task.Run(Sub() Receive(s, id))
         Catch ex As Exception
             DisConnect()
         End Try
     End Sub
 
-    Private Sub Receive(ByVal s As NetworkStream, ByVal id As UShort)
+    ''' <summary>读到连接关闭为止；超时请求迟到的应答（事务号不是最新的）丢掉</summary>
+    Private Sub Receive(ByVal s As NetworkStream)
         Try
-            Dim head() As Byte = ReadExactly(s, 7)
-            Dim pdu() As Byte = ReadExactly(s, (CInt(head(4)) << 8 Or head(5)) - 1)
-            If ((CInt(head(0)) << 8) Or head(1)) <> id OrElse pdu(0) <> expectedFun Then Return
-            Select Case pdu(0)
-                Case 1, 2, 3, 4, 11
-                    ReadData = pdu.Skip(2).Take(pdu(1)).ToArray()
-                Case Else
-                    ReadData = pdu.Skip(3).Take(2).ToArray()
-            End Select
-            ReadSuccess = True
+            Do
+                Dim head() As Byte = ReadExactly(s, 7)
+                Dim pdu() As Byte = ReadExactly(s, (CInt(head(4)) << 8 Or head(5)) - 1)
+                If ((CInt(head(0)) << 8) Or head(1)) <> transaction OrElse pdu(0) <> expectedFun Then Continue Do
+                Select Case pdu(0)
+                    Case 1, 2, 3, 4, 11
+                        ReadData = pdu.Skip(2).Take(pdu(1)).ToArray()
+                    Case Else
+                        ReadData = pdu.Skip(3).Take(2).ToArray()
+                End Select
+                ReadSuccess = True
+            Loop
         Catch ex As Exception
             Common.debugPrint("ModbusTcpClient " & ex.Message)
         End Try
