@@ -133,11 +133,14 @@ Public Class HGM9X00Tests
         f.英文ToolStripMenuItem.PerformClick()
         Assert.Equal("Module", f.TreeView1.Nodes(0).Text)
         Assert.Equal("1", HGM9X00.Define.InitValue(1))
+        Assert.Equal("File(&F)", f.FileMenu.Text)                               '菜单取自窗体资源
         f.繁体中文ToolStripMenuItem1.PerformClick()
         Assert.Equal(Common._Language.zh_TW, Common.Language)
         Assert.Equal("模塊配置", f.TreeView1.Nodes(0).Text)
+        Assert.Equal("讀取配置", f.ToolStripButton9.Text)
         f.中文ToolStripMenuItem.PerformClick()
         Assert.Equal("模块配置", f.TreeView1.Nodes(0).Text)
+        Assert.Equal("读取配置", f.ToolStripButton9.Text)
     End Sub
 
     <Fact>
