@@ -143,6 +143,19 @@ Public Class HAT553Tests
     End Sub
 
     <Fact>
+    Public Sub PCTimeButtonWritesTheControllerClock()
+        Dim c As New HAT553.HAT553("HAT553")
+        Dim tv As New TreeView
+        c.LoadTree(tv)
+        c.TreeViewEvents(New TreeViewEventArgs(tv.Nodes.Find("通讯设置", True)(0)))
+        Find(Of Button)("PCTime_Command").PerformClick()
+        Cycle(c, 1)
+        Assert.Contains(String.Format("-06-04-13-00-{0:X2}-", Now.Year Mod 100), Stub.Frames())    '1043 年 … 1049 秒
+        Assert.Contains("-06-04-19-", Stub.Frames())
+        Common.fr.Close()
+    End Sub
+
+    <Fact>
     Public Sub RefusedRemoteAccessWritesNothing()
         Dim c As New HAT553.HAT553("HAT553")
         Assert.True(HAT553.Common_553.ReadWriteData(1, 6, 3406, 3))     '下位机：遥调遥控不使能

@@ -42,6 +42,7 @@ Partial Class Frm_Communication
         Me.Label21 = New System.Windows.Forms.Label()
         Me.Label24 = New System.Windows.Forms.Label()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.PCTime_Command = New System.Windows.Forms.Button()
         Me.Panel1.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
         Me.SuspendLayout()
@@ -50,9 +51,10 @@ Partial Class Frm_Communication
         '
         Me.Panel1.Anchor = System.Windows.Forms.AnchorStyles.Top
         Me.Panel1.Controls.Add(Me.GroupBox2)
+        Me.Panel1.Controls.Add(Me.PCTime_Command)
         Me.Panel1.Location = New System.Drawing.Point(10, 12)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(670, 177)
+        Me.Panel1.Size = New System.Drawing.Size(670, 195)
         Me.Panel1.TabIndex = 0
         '
         'GroupBox2
@@ -290,6 +292,16 @@ Partial Class Frm_Communication
         '
         Me.Timer1.Interval = 500
         '
+        'PCTime_Command
+        '
+        Me.PCTime_Command.Font = New System.Drawing.Font("Arial", 10.5!)
+        Me.PCTime_Command.Location = New System.Drawing.Point(8, 162)
+        Me.PCTime_Command.Name = "PCTime_Command"
+        Me.PCTime_Command.Size = New System.Drawing.Size(174, 25)
+        Me.PCTime_Command.TabIndex = 168
+        Me.PCTime_Command.Text = "写入电脑时间"
+        Me.PCTime_Command.UseVisualStyleBackColor = True
+        '
         'Frm_Communication
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
@@ -322,4 +334,5 @@ Partial Class Frm_Communication
     Public WithEvents Button11 As System.Windows.Forms.Button
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents PCTime_Command As System.Windows.Forms.Button
 End Class

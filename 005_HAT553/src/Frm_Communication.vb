@@ -40,6 +40,7 @@ Public Class Frm_Communication
             Me.Button16.Text = "设置"
             Me.Button10.Text = "设置"
             Me.Button11.Text = "设置"
+            Me.PCTime_Command.Text = "写入电脑时间"
 
         ElseIf Language = 2 Then
             Me.GroupBox2.Text = "通訊設置"
@@ -52,6 +53,7 @@ Public Class Frm_Communication
             Me.Button16.Text = "設置"
             Me.Button10.Text = "設置"
             Me.Button11.Text = "設置"
+            Me.PCTime_Command.Text = "寫入電腦時間"
 
         ElseIf Language = 1 Then
             Me.GroupBox2.Text = "Communications Options"
@@ -64,6 +66,7 @@ Public Class Frm_Communication
             Me.Button16.Text = "Set"
             Me.Button10.Text = "Set"
             Me.Button11.Text = "Set"
+            Me.PCTime_Command.Text = "Set PC Time"
         End If
     End Sub
 
@@ -116,7 +119,7 @@ Public Class Frm_Communication
     End Sub
 
 
-    Private Sub PCTime_Command_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PCTime_Command_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCTime_Command.Click
         Cmd.JZFFFFEnable = True
 
         If ComCmd.WriteJZData <> 0 Then
