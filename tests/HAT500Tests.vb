@@ -48,6 +48,17 @@ Public Class HAT500Tests
     End Sub
 
     <Fact>
+    Public Sub CancelOnTheConnectPromptKeepsTheModel()
+        Dim f As HAT500.FrmMain = Start("HAT553LT")
+        Answer.Accept = False
+        HAT500.Define.FirstConnect = False                                    '首次连接：提问读配置，按取消
+        Assert.True(Until(Function() HAT500.Define.FirstConnect))
+        Assert.Equal("HAT553LT", Common.InitValue(0))
+        Assert.True(Until(Function() TypeOf HAT500.Define.CurrentMonitorContr Is HAT553.HAT553))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub ConnectedModelOfAnotherKindIsPolledByItsOwnClass()
         Dim f As HAT500.FrmMain = Start("HAT530P")
         Assert.IsType(Of HAT530P.HAT530P)(HAT500.Define.CurrentContr)

@@ -126,9 +126,6 @@ Partial Public Class FrmMain
                 ' The read offer is made only while FirstConnect is False and the controller name
                 ' is not "XXX".
                 If Not FirstConnect And SmartGen.Common.ContrMonitorName <> "XXX" Then
-                    ' InitValue(0) is set to the connected model before the prompt, so it stays
-                    ' changed even if the user cancels.
-                    SmartGen.Common.InitValue(0) = SmartGen.Common.ContrMonitorName
                     If MsgBox(Info(ParaSet.info_Text.通讯已连接是否读取配置), vbOKCancel + MsgBoxStyle.Information) = vbOK Then
                         Select Case SmartGen.Common.ContrMonitorName
                             ' Both variants keep their own name as the configured model. The model
