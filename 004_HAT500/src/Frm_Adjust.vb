@@ -61,7 +61,7 @@ Public Class Frm_Adjust
             ReDim JZDataBuf(UBound(JZSJData))
             For i As Integer = 0 To UBound(JZSJData)
                 Dim v As String = DataGridView1.Rows(i).Cells(2).Value & ""
-                JZDataBuf(i) = IIf(v.Trim = "", &HFFFF, Val(v))
+                JZDataBuf(i) = If(v.Trim = "", &HFFFF, CLng(Val(v)) And &HFFFF)
             Next
             Start = IIf(SmartGen.Common.ContrMonitorName = "HAT560N", CompanyJZAddr + 20, 2000)
         End If
