@@ -66,8 +66,10 @@ Public Module OldModelPages
                 New Integer() {25, 26, 27, 54}}                                               '用户信息页
         End If
         Dim S As Integer = PY_System, M As Integer = PY_Module
+        Dim Mods As New List(Of Integer) From {S, S + 19, S + 20, PY_Timers + 8, M, M + 1, M + 2, M + 3}
+        If SmartGen.Common.InitValue(0) = "HAT530N" Then Mods.Add(M + 5)       'HAT520N 在 1600 只读 4 个字，M + 5 不是它的设置
         Return New Integer()() {
-            New Integer() {S, S + 19, S + 20, PY_Timers + 8, M, M + 1, M + 2, M + 3, M + 5},  '模块设置
+            Mods.ToArray(),                                                                  '模块设置
             New Integer() {0, 1, 2, 3, 4, 5, 6, 7, 9, 10, 11},                                '定时器设置
             New Integer() {S + 1, S + 3, S + 4, S + 5, S + 6, S + 7, S + 8, S + 9, S + 10},     '电压
             New Integer() {S + 2, S + 11, S + 12, S + 13, S + 14, S + 15, S + 16, S + 17, S + 18}, '频率
