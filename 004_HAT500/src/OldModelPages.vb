@@ -129,11 +129,14 @@ Public Class PrintConfig
     End Sub
 
     Private Shared Sub PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
+        ' Mono 打印时不管 PageUnit，总按磅（1/72 英寸）画；设为磅，行高和页面区域（MarginBounds 以 1/100 英寸计）都按磅算
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim X As Single = e.MarginBounds.Left * 0.72F, Bottom As Single = e.MarginBounds.Bottom * 0.72F
         Using Font As New Font(FontFamily.GenericSansSerif, 10)
-            Dim y As Single = e.MarginBounds.Top
-            Do While Line < Lines.Count AndAlso y + Font.Height <= e.MarginBounds.Bottom
-                e.Graphics.DrawString(Lines(Line), Font, Brushes.Black, e.MarginBounds.Left, y)
-                y += Font.Height
+            Dim y As Single = e.MarginBounds.Top * 0.72F, H As Single = Font.GetHeight(e.Graphics)
+            Do While Line < Lines.Count AndAlso y + H <= Bottom
+                e.Graphics.DrawString(Lines(Line), Font, Brushes.Black, X, y)
+                y += H
                 Line += 1
             Loop
         End Using
