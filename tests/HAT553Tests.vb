@@ -125,7 +125,7 @@ Public Class HAT553Tests
     End Sub
 
     <Fact>
-    Public Sub CommunicationPageWritesEachSetting()
+    Public Sub CommunicationPageWritesEachSettingAndThePCTime()
         Dim c As New HAT553.HAT553("HAT553")
         Reg(3406)                                                        '通讯正常后按钮才可用
         Dim tv As New TreeView
@@ -138,21 +138,12 @@ Public Class HAT553Tests
             Assert.Equal(CUShort(s(3)), Reg(CUShort(s(2))))
         Next
         Assert.True(HAT553.Common_553.ReadWriteData(1, 6, 3406, 0))     '恢复遥调遥控使能
-        Common.fr.Close()
-        Assert.False(Common.ComCmd.RMonitorConfig)
-    End Sub
-
-    <Fact>
-    Public Sub PCTimeButtonWritesTheControllerClock()
-        Dim c As New HAT553.HAT553("HAT553")
-        Dim tv As New TreeView
-        c.LoadTree(tv)
-        c.TreeViewEvents(New TreeViewEventArgs(tv.Nodes.Find("通讯设置", True)(0)))
         Find(Of Button)("PCTime_Command").PerformClick()
         Cycle(c, 1)
-        Assert.Contains(String.Format("-06-04-13-00-{0:X2}-", Now.Year Mod 100), Stub.Frames())    '1043 年 … 1049 秒
+        Assert.Contains(String.Format("-06-04-13-00-{0:X2}-", Now.Year Mod 100), Stub.Frames())    '电脑时间：1043 年 … 1049 秒
         Assert.Contains("-06-04-19-", Stub.Frames())
         Common.fr.Close()
+        Assert.False(Common.ComCmd.RMonitorConfig)
     End Sub
 
     <Fact>
