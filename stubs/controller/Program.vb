@@ -71,7 +71,7 @@ Module Program
         End SyncLock
     End Sub
 
-    ''' <summary>型号码（功能码 11 第 0 字）与版本字，按 004 Common.vb ReadMoudleInfo 与 brief 的约定</summary>
+    ''' <summary>型号码（功能码 11 第 0 字）与版本字，按 004_HAT500/src/Common.vb 的 ReadMoudleInfo 与 README 的 “Controller stand-in” 一节</summary>
     Function SetIdentity() As Boolean
         Dim code As Integer
         Select Case Model
