@@ -54,9 +54,13 @@ Public Class EditConfigShort_
         End Get
         Set(ByVal value As String)
             _cUnit = value
-            ' This shows the raw slider step, not divided by CNTScale, until the next value
+            ' This shows the slider step divided by CNTScale, in the same format as a value
             ' change.
-            Me.Label3.Text = CStr(Me.TrackBar1.Value) + _cUnit
+            If _cViewStyle = CVType.正常显示 Then
+                Me.Label3.Text = Format(Me.TrackBar1.Value / _ntScale, _strFomat) + _cUnit
+            Else
+                Me.Label3.Text = DisTime(Me.TrackBar1.Value / _ntScale)
+            End If
         End Set
     End Property
     <ComponentModel.Description("当前显示值")> _
