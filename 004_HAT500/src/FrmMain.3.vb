@@ -126,7 +126,7 @@ Partial Public Class FrmMain
                 连接EToolStripMenuItem.Text = "&Connection"
                 另存为ToolStripMenuItem.Text = "Save As(&A)"
                 模块ToolStripMenuItem.Text = "&Module"
-                系统工具ToolStripMenuItem.Text = "系统工具(&T)"
+                系统工具ToolStripMenuItem.Text = "System &Tools"
                 写入配置WToolStripMenuItem.Text = "&Write Config"
                 选项TToolStripMenuItem.Text = "&Option"
                 英文ToolStripMenuItem.Text = "英文/English"
