@@ -79,6 +79,9 @@ Public Class HAT500Tests
         Assert.Equal(1, CInt(Common.ModAddr))
         f.ToolStripTextBox3.Text = "17"
         Assert.Equal(17, CInt(Common.ModAddr))
+        f.ToolStripTextBox3.Text = ""                                         '清空后键入的数字不接在 1 之后
+        f.ToolStripTextBox3.Text &= "5"
+        Assert.Equal(5, CInt(Common.ModAddr))
         f.ToolStripTextBox3.Text = "1"
         f.ToolStripComboBox1.SelectedIndex = 0                                '停止位 1：周期按 _StopBits 设串口
         Assert.Equal(IO.Ports.StopBits.One, Common._StopBits)

@@ -75,6 +75,9 @@ Public Class HGM9X00Tests
         Assert.Equal(1, CInt(Common.ModAddr))
         f.ToolStripTextBox3.Text = "12"
         Assert.Equal(12, CInt(Common.ModAddr))
+        f.ToolStripTextBox3.Text = ""                                         '清空后键入的数字不接在 1 之后
+        f.ToolStripTextBox3.Text &= "5"
+        Assert.Equal(5, CInt(Common.ModAddr))
         f.ToolStripTextBox3.Text = "1"
     End Sub
 

@@ -110,7 +110,7 @@ Partial Public Class FrmMain
     End Sub
 
     Sub FrmMain_load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        debugPrint(String.Format(CStr(Now), "yyyy-MM-dd HH:mm:ss.fff").ToString() + My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Log.txt", False)
+        debugPrint(String.Format("{0:yyyy-MM-dd HH:mm:ss.fff}", Now) + My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Log.txt", False)
         Dim pName As String
         pName = Process.GetCurrentProcess.ProcessName
         Dim aa As Integer = Process.GetProcessesByName(pName).Length
@@ -118,6 +118,7 @@ Partial Public Class FrmMain
         If aa > 1 Then
             MsgBox(Info(ParaSet.info_Text.是否打开此应用程序), MsgBoxStyle.OkOnly)
             Me.Close()
+            End
         End If
         warnFrm = New Frm_DownLoadPic
         pName = Nothing
@@ -231,7 +232,7 @@ Partial Public Class FrmMain
         ' Typed text outside 1 to 254 becomes 1. Non-numeric text gives Val = 0, so "abc" -> 1 and
         ' "300" -> 1.
         ModAddr = CByte(IIf(Val(ToolStripTextBox3.Text) > 254 Or Val(ToolStripTextBox3.Text) < 1, 1, Val(ToolStripTextBox3.Text)))
-        If ToolStripTextBox3.Text <> Str(ModAddr) Then ToolStripTextBox3.Text = ModAddr
+        If ToolStripTextBox3.Text <> "" AndAlso ToolStripTextBox3.Text <> CStr(ModAddr) Then ToolStripTextBox3.Text = CStr(ModAddr)
     End Sub
 
     Sub ComCheck() '端口检测

@@ -187,7 +187,7 @@ Partial Public Class FrmMain
         ' Addresses are kept to 1–254. Text that is out of range or not numeric becomes 1, so "0",
         ' "255" and "abc" all give 1, while "12abc" gives 12.
         ModAddr = CByte(IIf(Val(ToolStripTextBox3.Text) > 254 Or Val(ToolStripTextBox3.Text) < 1, 1, Val(ToolStripTextBox3.Text)))
-        If ToolStripTextBox3.Text <> CStr(ModAddr) Then ToolStripTextBox3.Text = ModAddr
+        If ToolStripTextBox3.Text <> "" AndAlso ToolStripTextBox3.Text <> CStr(ModAddr) Then ToolStripTextBox3.Text = ModAddr
         SmartGen.Common.ModAddr = ModAddr
     End Sub
 
