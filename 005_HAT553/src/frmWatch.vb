@@ -55,7 +55,7 @@ Partial Public Class frmWatch
     "B Failed to Closed ", "B Failed to Open ", "A Over Current Trip", "B Over Current Trip", "Forced Open Fault", "Genset A Fault", _
     "Genset B Fault", "Switch Trip Alarm", "Sync Fail Fault", "A Close Status", "B Close Status", "Manual", "Auto", "A Close", _
     "A Open", "A Master", "Alarm Reset", "Genset Start", "Genset Stop", "B Close", "B Open", _
-    "B Master", "Forced Open", "AutoTrans./Res.", "AutoTrans/NonRes", "A Trip Fault", "Voltage Abnormal", "Simult. Dual Close", "Reclose Fault"}
+    "B Master", "Forced Open", "AutoTrans./Res.", "AutoTrans/NonRes", "A Trip Fault", "Open Control Output", "Simult. Dual Close", "Reclose Fault"}
 
     ''' <summary>
     ''' InitializeComponent creates the controls declared in the designer file. Any code that
