@@ -123,6 +123,7 @@ Partial Public Class FrmMain
                     filenum = FreeFile()
                     FileOpen(filenum, FileName, OpenMode.Input)
                     Dim valnum As Integer
+                    Try
 
                     While Not EOF(filenum)
                         Input(filenum, LineValue)
@@ -401,7 +402,9 @@ Partial Public Class FrmMain
                             End If
                         End If
                     End While
-                    FileClose(filenum)
+                    Finally
+                        FileClose(filenum)
+                    End Try
                     ReadWriteFlag = True
                     fr.Enabled = False
                     fr.Enabled = True
