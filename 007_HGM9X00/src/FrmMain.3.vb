@@ -4,6 +4,8 @@ Imports System.Resources
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
+    Private MainsGroupBox2Height As Integer = -1
+
     ''' <summary>
     ''' Handles a tree selection. It first reshapes the monitoring submenu for the detected model
     ''' when a monitoring item is chosen, then maps the item text to one shared child form, prepares
@@ -222,11 +224,13 @@ Partial Public Class FrmMain
                 Frm_Mains.Panel2.Visible = True
                 Frm_Mains.Panel1.Visible = False
                 Frm_Mains.Panel8.Visible = False
-                ' The group box is shrunk from its current height by the hidden Panel8 plus a
+                Frm_Mains.Panel7.Visible = True
+                ' The group box is shrunk from its original height by the hidden Panel8 plus a
                 ' 10-pixel margin, and the flow panel is set 35 pixels shorter than the group. For
                 ' example, a height of 200 with a 60-pixel Panel8 becomes 130, and the flow panel
                 ' becomes 95.
-                Frm_Mains.GroupBox2.Height = Frm_Mains.GroupBox2.Height - Frm_Mains.Panel8.Height - 10
+                If MainsGroupBox2Height < 0 Then MainsGroupBox2Height = Frm_Mains.GroupBox2.Height
+                Frm_Mains.GroupBox2.Height = MainsGroupBox2Height - Frm_Mains.Panel8.Height - 10
                 Frm_Mains.FlowLayoutPanel1.Height = Frm_Mains.GroupBox2.Height - 35
                 Define.fr = Frm_Mains
             Case "市电频率", "市電頻率", "Mains Frequency"
@@ -250,9 +254,11 @@ Partial Public Class FrmMain
                 Frm_Mains.Panel2.Visible = True
                 Frm_Mains.Panel1.Visible = False
                 Frm_Mains.Panel7.Visible = False
+                Frm_Mains.Panel8.Visible = True
                 ' This is the same arithmetic as for mains voltage, but it hides and subtracts
                 ' Panel7 instead of Panel8.
-                Frm_Mains.GroupBox2.Height = Frm_Mains.GroupBox2.Height - Frm_Mains.Panel7.Height - 10
+                If MainsGroupBox2Height < 0 Then MainsGroupBox2Height = Frm_Mains.GroupBox2.Height
+                Frm_Mains.GroupBox2.Height = MainsGroupBox2Height - Frm_Mains.Panel7.Height - 10
                 Frm_Mains.FlowLayoutPanel1.Height = Frm_Mains.GroupBox2.Height - 35
                 Define.fr = Frm_Mains
 
