@@ -22,7 +22,8 @@ Partial Public Class FrmMain
         SmartGen.Common.Language = SmartGen.Common._Language.Zh_Cn
 
 
-        ' The cases differ only in the title text, and an unlisted model takes the HGM8140 title.
+        ' The HGM8140 cases differ only in the title text, an HGM9000 model rebuilds its own tree
+        ' texts, and an unlisted model takes the HGM8140 title.
         Select Case InitValue(0)
             Case "HGM8140"
                 changeLanguage("zh-CN", Me)
@@ -54,6 +55,10 @@ Partial Public Class FrmMain
                 Me.Text = "HGM8140ZD  V" + Application.ProductVersion
                 CurrentContr.LoadTree(TreeView1)
 
+            Case "HGM9120", "HGM9210", "HGM9220", "HGM9310", "HGM9320", "HGM9310MPU(CAN)", "HGM9320MPU(CAN)", "HGM9410", "HGM9420", "HGM9510", "HGM9520", "HGM9560", "HGM9580", "HGM9610", "HGM9620", "HGM9530", "HGM9540"
+                changeLanguage("zh-CN", Me)
+                Me.Text = InitValue(0) + "  V" + Application.ProductVersion
+                TreeLanguage()
             Case Else
                 changeLanguage("zh-CN", Me)
                 Me.Text = "HGM8140  V" + Application.ProductVersion
@@ -122,6 +127,10 @@ Partial Public Class FrmMain
                     changeLanguage("en-US", Me)
                     Me.Text = "HGM8140ZD  V" + Application.ProductVersion
                 CurrentContr.LoadTree(TreeView1)
+                Case "HGM9120", "HGM9210", "HGM9220", "HGM9310", "HGM9320", "HGM9310MPU(CAN)", "HGM9320MPU(CAN)", "HGM9410", "HGM9420", "HGM9510", "HGM9520", "HGM9560", "HGM9580", "HGM9610", "HGM9620", "HGM9530", "HGM9540"
+                    changeLanguage("en-US", Me)
+                    Me.Text = InitValue(0) + "  V" + Application.ProductVersion
+                    TreeLanguage()
                 Case Else
 
                     changeLanguage("en-US", Me)

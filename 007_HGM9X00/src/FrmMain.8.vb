@@ -17,6 +17,9 @@ Partial Public Class FrmMain
         Dim leftMargin As Single = ev.MarginBounds.Left - 50        'ev.MarginBounds.Left 处于纸左边界，设置为50
         Dim topMargin As Single = ev.MarginBounds.Top - 50          'ev.MarginBounds.Top 处于纸上边界，设置为50
         Dim line As String = Nothing
+        Dim titleFont As Font = New Font("Arial", 14)
+        Dim pageFont As Font = New Font("Arial", 10)
+        Dim sf As StringFormat = New StringFormat()
         ' 设定每页真正打印行数
         linesPerPage = 2 * (CInt(ev.MarginBounds.Height / _
            printFont.GetHeight(ev.Graphics)) + 7)
@@ -26,11 +29,11 @@ Partial Public Class FrmMain
         '初始化
         If InitValue(1) = 0 Then
             '标题大小，位置
-            ev.Graphics.DrawString("HGM9XXX模块配置清单", New _
-            Font("Arial", 14), Brushes.Black, leftMargin, 10, New StringFormat())
+            ev.Graphics.DrawString("HGM9XXX模块配置清单", _
+            titleFont, Brushes.Black, leftMargin, 10, sf)
             '页码，ev.MarginBounds.Width-100为纸张的右边，30为距上边
-            ev.Graphics.DrawString("第" & (PageNum) & "页", New _
-            Font("Arial", 10), Brushes.Black, ev.MarginBounds.Width - 100, 30, New StringFormat())
+            ev.Graphics.DrawString("第" & (PageNum) & "页", _
+            pageFont, Brushes.Black, ev.MarginBounds.Width - 100, 30, sf)
             '循环，左右两列打印
             Do While count < linesPerPage
                 line = streamToPrint.ReadLine()
@@ -40,48 +43,48 @@ Partial Public Class FrmMain
                 ' linesPerPage is always even, so this half is exact even though / gives a Double.
                 If count < linesPerPage / 2 Then
                     Yposition = topMargin + (count * printFont.GetHeight(ev.Graphics))
-                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin, Yposition, New StringFormat())
+                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin, Yposition, sf)
                 Else
                     ' Right-column rows restart at the top margin, offset by half a page of lines.
                     Yposition = CSng(topMargin + ((count - linesPerPage / 2) * printFont.GetHeight(ev.Graphics)))
-                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin + 300, Yposition, New StringFormat())  '左边范围/300:两列字符串间距
+                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin + 300, Yposition, sf)  '左边范围/300:两列字符串间距
                 End If
                 count += 1
             Loop
         ElseIf InitValue(1) = 2 Then
-            ev.Graphics.DrawString("HGM9XXX模塊配置清單", New _
-            Font("Arial", 14), Brushes.Black, leftMargin, 10, New StringFormat())
-            ev.Graphics.DrawString("第" & (PageNum) & "頁", New _
-            Font("Arial", 10), Brushes.Black, ev.MarginBounds.Width - 100, 30, New StringFormat())
+            ev.Graphics.DrawString("HGM9XXX模塊配置清單", _
+            titleFont, Brushes.Black, leftMargin, 10, sf)
+            ev.Graphics.DrawString("第" & (PageNum) & "頁", _
+            pageFont, Brushes.Black, ev.MarginBounds.Width - 100, 30, sf)
             Do While count < linesPerPage
                 line = streamToPrint.ReadLine()
                 If line Is Nothing Then Exit Do
                 If count < linesPerPage / 2 Then
                     Yposition = topMargin + (count * printFont.GetHeight(ev.Graphics))
-                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin, Yposition, New StringFormat())
+                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin, Yposition, sf)
                 Else
                     Yposition = CSng(topMargin + ((count - linesPerPage / 2) * printFont.GetHeight(ev.Graphics)))
-                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin + 300, Yposition, New StringFormat())
+                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin + 300, Yposition, sf)
                 End If
                 count += 1
             Loop
         Else
-            ev.Graphics.DrawString("HGM9XXX Configuration", New _
-            Font("Arial", 14), Brushes.Black, leftMargin, 10, New StringFormat())
-            ev.Graphics.DrawString("Page " & (PageNum), New _
-            Font("Arial", 10), Brushes.Black, ev.MarginBounds.Width - 100, 30, New StringFormat())
+            ev.Graphics.DrawString("HGM9XXX Configuration", _
+            titleFont, Brushes.Black, leftMargin, 10, sf)
+            ev.Graphics.DrawString("Page " & (PageNum), _
+            pageFont, Brushes.Black, ev.MarginBounds.Width - 100, 30, sf)
             Do While count < linesPerPage
                 line = streamToPrint.ReadLine()
                 If line Is Nothing Then Exit Do
                 If count < linesPerPage / 2 Then
                     ' 左边
                     Yposition = topMargin + (count * printFont.GetHeight(ev.Graphics))
-                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin, Yposition, New StringFormat())
+                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin, Yposition, sf)
                 Else
                     ' 右边
                     Yposition = CSng(topMargin + ((count - linesPerPage / 2) * printFont.GetHeight(ev.Graphics)))
                     ' English lines get 400 units of column gap instead of 300.
-                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin + 400, Yposition, New StringFormat())
+                    ev.Graphics.DrawString(line, printFont, Brushes.Black, leftMargin + 400, Yposition, sf)
                 End If
                 count += 1
             Loop
@@ -94,6 +97,9 @@ Partial Public Class FrmMain
             ev.HasMorePages = False
             MsgBox(Common.Info(info_Text.打印完毕), MsgBoxStyle.Information, Common.Info(info_Text.提示))
         End If
+        titleFont.Dispose()
+        pageFont.Dispose()
+        sf.Dispose()
     End Sub
     '定义打开
     Private Sub 系统工具TToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 系统工具TToolStripMenuItem.Click
@@ -143,8 +149,9 @@ Partial Public Class FrmMain
             InitValue(1) = CStr(2)
 
             SmartGen.Common.Language = 2
-            ' Every branch applies the same culture and reloads the tree, and differs only in the
-            ' title. Unknown models get the HGM8140 title.
+            ' Every branch applies the same culture. The HGM8140 branches reload the tree and differ
+            ' only in the title, an HGM9000 model rebuilds its own tree texts, and unknown models get
+            ' the HGM8140 title.
             Select Case InitValue(0)
                 Case "HGM8140"
                     changeLanguage("zh-TW", Me)
@@ -170,6 +177,10 @@ Partial Public Class FrmMain
                     changeLanguage("zh-TW", Me)
                     Me.Text = "HGM8140ZD  V" + Application.ProductVersion
                     CurrentContr.LoadTree(Me.TreeView1)
+                Case "HGM9120", "HGM9210", "HGM9220", "HGM9310", "HGM9320", "HGM9310MPU(CAN)", "HGM9320MPU(CAN)", "HGM9410", "HGM9420", "HGM9510", "HGM9520", "HGM9560", "HGM9580", "HGM9610", "HGM9620", "HGM9530", "HGM9540"
+                    changeLanguage("zh-TW", Me)
+                    Me.Text = InitValue(0) + "  V" + Application.ProductVersion
+                    TreeLanguage()
                 Case Else
                     changeLanguage("zh-TW", Me)
                     Me.Text = "HGM8140  V" + Application.ProductVersion
@@ -204,6 +215,8 @@ Partial Public Class FrmMain
             g.DrawString(">", f, br, Splitter1.Width / 2 - 8, Splitter1.Height / 2 - 20)
         End If
         g.Dispose()
+        f.Dispose()
+        br.Dispose()
     End Sub
 
     Private Sub Splitter1_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Splitter1.MouseCaptureChanged
