@@ -194,7 +194,6 @@ Public Class BigConfig
                 End If
 
                 If Equals(Define_6100N.BigConfig_IP_2500) AndAlso (j >= 6 And j <= 11 And Not ComCmd.WriteMAC) Then
-                    j = j + 1
                     Continue For
                 End If
                 ' Cancelling stops at the next changed item and leaves the remaining items
