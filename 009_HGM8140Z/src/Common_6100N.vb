@@ -860,10 +860,11 @@ Error_Handl:
             ' A mismatch is settled by the InPW dialog: OK counts as a correct password, and
             ' any other result counts as wrong. ModPassword keeps the value that was read
             ' either way.
-            Dim inputPWForm As New InPW()
-            If inputPWForm.ShowDialog() = DialogResult.OK Then
-                Return ReadPWResult.密码正确
-            End If
+            Using inputPWForm As New InPW()
+                If inputPWForm.ShowDialog() = DialogResult.OK Then
+                    Return ReadPWResult.密码正确
+                End If
+            End Using
             Return ReadPWResult.密码错误
         End If
 
