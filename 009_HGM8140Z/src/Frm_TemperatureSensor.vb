@@ -209,13 +209,13 @@ Public Class Frm_TemperatureSensor
         End If
     End Sub
     ''' <summary>
-    ''' Loading a curve moves a built-in selection (index above 1) to index 1 first. WriteValue
+    ''' Loading a curve moves a built-in selection (index 2 to 8) to index 1 first. WriteValue
     ''' copies the built-in curve table into BigConfig_1106 for indexes 2 to 8, so without this the
     ''' loaded points would be overwritten on the next write.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If FrmSelectCurve.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If Me.ComboBox1.SelectedIndex > 1 Then
+            If Me.ComboBox1.SelectedIndex > 1 And Me.ComboBox1.SelectedIndex < 9 Then
                 Me.ComboBox1.SelectedIndex = 1
             End If
             For i As Byte = 0 To 7
