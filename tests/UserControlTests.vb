@@ -6,7 +6,7 @@ Public Class UserControlTests
 
     <Fact>
     Public Sub RowKeepsSliderNumberBoxAndValueInStepAndClamps()
-        ' 003 Frm_Timers 分闸延时 (0.1-100.0)s：滑块以 0.1s 为单位
+        ' HAT530P Frm_Timers 分闸延时 (0.1-100.0)s：滑块以 0.1s 为单位
         Dim row As New UserControl.EditConfig_
         row.CNTScale = 10 : row.CNumPoint = 1 : row.CNumIncrement = 0.1
         row.CTrackMax = 1000 : row.CTrackMin = 1 : row.CUnit = "s"
@@ -25,7 +25,7 @@ Public Class UserControlTests
 
     <Fact>
     Public Sub PageHandlerThatChangesValueLeavesBoxInStep()
-        ' 009 Frm_Gens 极数：页面在 CValueChange 中把奇数改为偶数
+        ' HGM8140Z Frm_Gens 极数：页面在 CValueChange 中把奇数改为偶数
         Dim row As New UserControl.EditConfig_
         row.CTrackMax = 64 : row.CTrackMin = 2
         AddHandler row.CValueChange, Sub(s, e) If row.CValue Mod 2 <> 0 Then row.CValue += 1

@@ -261,7 +261,7 @@ Public Class Common
 
     ''' <summary>
     ''' 让打开的页面重新读取或写回数值（页面在 Enabled 变化时按 ReadValueFlag 处理）。
-    ''' ReadValueFlag 只在这次切换中有效（同 009 读配置）：Mono 打开模态对话框时也切换各窗口的 Enabled，
+    ''' ReadValueFlag 只在这次切换中有效（同 HGM8140Z 读配置）：Mono 打开模态对话框时也切换各窗口的 Enabled，
     ''' 标志留为 True 会把用户改过的值重新读回。
     ''' </summary>
     Public Shared Sub FromRefresh()

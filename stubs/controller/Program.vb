@@ -71,7 +71,7 @@ Module Program
         End SyncLock
     End Sub
 
-    ''' <summary>型号码（功能码 11 第 0 字）与版本字，按 004_HAT500/src/Common.vb 的 ReadMoudleInfo 与 README 的 “Controller stand-in” 一节</summary>
+    ''' <summary>型号码（功能码 11 第 0 字）与版本字，按 HAT500/src/Common.vb 的 ReadMoudleInfo 与 README 的 “Controller stand-in” 一节</summary>
     Function SetIdentity() As Boolean
         Dim code As Integer
         Select Case Model
@@ -103,7 +103,7 @@ Module Program
             Next
         End If
         If Model.StartsWith("HGM") Then
-            SetReg(保持寄存器, 50, 24)      '009 版本字（Config.vb 的 15/16/24 分界）
+            SetReg(保持寄存器, 50, 24)      'HGM8140Z 版本字（Config.vb 的 15/16/24 分界）
             SetReg(保持寄存器, 30000, 256)  '字库字数（WorkMain_6100N.vb 至少读 256 个）
         End If
         Return True
@@ -154,7 +154,7 @@ Module Program
                 SetReg(保持寄存器, start, count)
                 AddWords(r, start, count)
             Case 12
-                '004 旧型号事件记录：0/0 读记录头（高字节条数，低字节最新位置），&HFF/0 清除，k/1 读第 k 条
+                'HAT500 旧型号事件记录：0/0 读记录头（高字节条数，低字节最新位置），&HFF/0 清除，k/1 读第 k 条
                 If start = &HFF And count = 0 Then
                     SetReg(事件记录, 0, 0)
                     AddWords(r, start, count)
@@ -187,7 +187,7 @@ Module Program
 #End Region
 
 #Region "串口与 USB：RTU 帧"
-    ''' <summary>一帧请求的长度；功能码 9/10 的帧式两条链路不同（004 ReadWriteZiKu 走串口，009 ReadWrite_09_10 走 USB）</summary>
+    ''' <summary>一帧请求的长度；功能码 9/10 的帧式两条链路不同（HAT500 ReadWriteZiKu 走串口，HGM8140Z ReadWrite_09_10 走 USB）</summary>
     Function FrameLength(ByVal buf As List(Of Byte), ByVal usb As Boolean) As Integer
         If buf.Count < 2 Then Return Integer.MaxValue
         Select Case buf(1)
@@ -206,7 +206,7 @@ Module Program
         If fun = 9 Or (fun = 10 And usb) Then
             r = req.Take(req.Length - 2).ToList()      '原帧回送，发送方只查长度与 CRC
         ElseIf fun = 10 Then
-            '004 串口功能码 10 等 9 + 2n 个字节：回送帧头，数据按十六进制文本回送
+            'HAT500 串口功能码 10 等 9 + 2n 个字节：回送帧头，数据按十六进制文本回送
             r = req.Take(7).ToList()
             For Each b As Byte In req.Skip(7).Take(req(6))
                 r.AddRange(Text.Encoding.ASCII.GetBytes(b.ToString("X2")))

@@ -1,5 +1,5 @@
 ''' <summary>
-''' HAT530P 通用函数；ReadWriteData 也是 ATS 模块（005、001）共用的 Modbus 读写。
+''' HAT530P 通用函数；ReadWriteData 也是 ATS 模块（HAT553、HAT553V）共用的 Modbus 读写。
 ''' </summary>
 Public Module Common_530P
 

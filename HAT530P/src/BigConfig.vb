@@ -1,5 +1,5 @@
 ''' <summary>
-''' 一个参数块：Addr 起连续 ConfigList.Count 个寄存器。001、003、005 共用这一份。
+''' 一个参数块：Addr 起连续 ConfigList.Count 个寄存器。HAT553V、HAT530P、HAT553 共用这一份。
 ''' IndataValue 为界面/文件中的值，ModValue 为控制器中的值，InitValue 为默认值。
 ''' </summary>
 Public Class BigConfig
