@@ -113,16 +113,14 @@ Partial Public Class FrmMain
         debugPrint(String.Format("{0:yyyy-MM-dd HH:mm:ss.fff}", Now) + My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Log.txt", False)
         Dim pName As String
         pName = Process.GetCurrentProcess.ProcessName
-        Dim aa As Integer = Process.GetProcessesByName(pName).Length
+        Dim runningCopies As Integer = Process.GetProcessesByName(pName).Length
         ' More than one process with this name means another copy is running.
-        If aa > 1 Then
+        If runningCopies > 1 Then
             MsgBox(Info(ParaSet.info_Text.是否打开此应用程序), MsgBoxStyle.OkOnly)
             Me.Close()
             End
         End If
         warnFrm = New Frm_DownLoadPic
-        pName = Nothing
-        aa = Nothing
         SmartGen.Common.COM = COM
         Frm_MDI = Me
         TopLable = Label1
@@ -133,11 +131,11 @@ Partial Public Class FrmMain
         inPw = New SmartGen.InPW
         SmartGen.Common.ToolStripLabel4 = ToolStripLabel4
         SmartGen.Common.ToolStripTextBox4 = ToolStripTextBox4
-        Dim BB As Integer = 0
+        Dim address As Integer = 0
         ToolStripTextBox3.BeginUpdate()
         ' Module addresses run from 1 to 254.
-        For BB = 1 To 254
-            ToolStripTextBox3.Items.Add(BB)
+        For address = 1 To 254
+            ToolStripTextBox3.Items.Add(address)
         Next
         ToolStripTextBox3.EndUpdate()
         '用一种逻辑来实现
