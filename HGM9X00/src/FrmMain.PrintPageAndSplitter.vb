@@ -146,7 +146,7 @@ Partial Public Class FrmMain
             Me.英文EnglishToolStripMenuItem.Checked = False
             Me.简体中文ToolStripMenuItem.Checked = False
             Me.繁体中文ToolStripMenuItem1.Checked = True
-            InitValue(1) = CStr(2)
+            InitValue(1) = "2"
 
             SmartGen.Common.Language = 2
             ' Every branch applies the same culture. The HGM8140 branches reload the tree and differ

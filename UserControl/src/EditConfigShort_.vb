@@ -250,7 +250,7 @@ Public Class EditConfigShort_
         '控件初始化
         InitializeComponent()
         Me.SuspendLayout()
-        Dim fontx As New Font("宋体", CType("9", Single), FontStyle.Regular, GraphicsUnit.Point)
+        Dim fontx As New Font("宋体", 9, FontStyle.Regular, GraphicsUnit.Point)
         Me.Font = fontx
         Me.Label1.Text = _cName
         Me.Label3.Text = _cView
