@@ -109,6 +109,8 @@ Public Class HAT500OldModelsTests
     <Fact>
     Public Sub ReadAndWriteTheConfigurationThroughTheCycle()
         Start("HAT560N", Stub560)
+        Assert.True(HAT500.Common.ReadWriteData(Common.ModAddr, 3, 40, 150))  'USB 分两帧（93 + 57）读，第一帧的 102 还在
+        Assert.Equal(1US, HAT500.Define.InData(62))
         Dim page As Form = Select_(0, 1)
         F.ToolStripButton1.PerformClick()                                     '读配置
         Assert.True(Cycle(Function() Not Common.ComCmd.RConfig))

@@ -1,8 +1,8 @@
-''' <summary>替身 HAT553：2000+7 额定电压 230，2400 开机延时 9；事件记录 2 条（第 1 条 A 电源合闸输出，第 2 条 B 电源合闸失败）</summary>
+''' <summary>替身 HAT553：2000+7 额定电压 230，2400 开机延时 9；事件记录 10 条（第 2 条 B 电源合闸失败，其余 A 电源合闸输出）</summary>
 Public Class HAT553StandIn
     Inherits StandIn
     Public Sub New()
-        MyBase.New("HAT553", "2007=230 2400=9 10000=2 10002=0 10015=514")
+        MyBase.New("HAT553", "2007=230 2400=9 10000=10 10002=0 10015=514")
     End Sub
 End Class
 
@@ -115,8 +115,8 @@ Public Class HAT553Tests
         Dim grid As DataGridView = Find(Of DataGridView)("DataGridView1")
         Common.ComCmd.ReadEventLog = True
         Cycle(c, 13)
-        Assert.Equal(2, grid.Rows.Count)
-        Assert.Equal("B电源合闸失败", grid.Rows(0).Cells(1).Value)     '最新的在前
+        Assert.Equal(10, grid.Rows.Count)                                  '130 个寄存器，分帧读
+        Assert.Equal("B电源合闸失败", grid.Rows(8).Cells(1).Value)     '最新的在前
         Common.ComCmd.ClrEventLog = True
         Cycle(c, 13)
         Assert.Equal(0, grid.Rows.Count)

@@ -18,13 +18,14 @@ Public Class HGM9X00StandIn
 End Class
 
 Public Class HGM9X00Tests
-    Implements IClassFixture(Of HGM9X00StandIn), IDisposable
+    Implements IClassFixture(Of HGM9X00StandIn), IClassFixture(Of HAT553StandIn), IDisposable
 
-    Private ReadOnly Stub As HGM9X00StandIn
+    Private ReadOnly Stub As HGM9X00StandIn, Other As HAT553StandIn
     Private ReadOnly Answer As New Dialogs(True, Sub(f) If TypeOf f Is HGM9X00.OperateSet Then CType(f, HGM9X00.OperateSet).TextBox1.Text = "1111") With {.Password = "8888"}
 
-    Public Sub New(ByVal stub As HGM9X00StandIn)
+    Public Sub New(ByVal stub As HGM9X00StandIn, ByVal other As HAT553StandIn)
         Me.Stub = stub
+        Me.Other = other
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -71,6 +72,12 @@ Public Class HGM9X00Tests
         Assert.Contains("-0B-00-00-00-06 > ", Stub.Frames())  '功能码 11 经 TCP
         f.ToolStripSplitButton1.SelectedItem = "USB"
         Assert.True(Common.USB_Com)
+        USB_HID.DevicePath = Other.Hid                                        '换接本程序不认识的型号，读配置时型号不变
+        Dim model As String = HGM9X00.Define.InitValue(0)
+        Assert.True(Until(Function() HGM9X00.Define.CurrentMonitorModuleName = "XXX" And f.ToolStripButton9.Enabled))
+        f.ToolStripButton9.PerformClick()
+        Assert.Equal(model, HGM9X00.Define.InitValue(0))
+        USB_HID.DevicePath = Stub.Hid
         f.ToolStripTextBox3.Text = "300"                                      '地址 1..254，其余为 1
         Assert.Equal(1, CInt(Common.ModAddr))
         f.ToolStripTextBox3.Text = "12"

@@ -445,7 +445,7 @@ L3:
 
         ' InData always has at least 59 entries after a call. Entries already stored are kept, and
         ' it grows below if a chunk reaches further.
-        ReDim Preserve InData(0 To 58)
+        If InData Is Nothing OrElse InData.Length < 59 Then ReDim Preserve InData(0 To 58)
 
         '寄存器读写需要根据读写的功能码，来判断开始放入数据的数组下标
         If ComCmd.RConfig Or ComCmd.RModeConfig Or ComCmd.WConfig Then
@@ -490,7 +490,7 @@ L3:
 
         If Not Success Then
             ComRetry -= 1
-            If ComRetry > 0 Then GoTo L3
+            If ComRetry > 0 Then GoTo L3 Else GoTo EndErr
         End If
         ' The next chunk starts DatLen registers further on in both the device address and InData.
         ' ByteNum is reset to 0 so the reply size is recomputed.

@@ -68,8 +68,8 @@ Module Mod_Event
         End If
         ReDim EventRecord(numofRec - 1)
         quantity = 13
-        ' All records are read in one request of 13 registers each, so 10 records need 130
-        ' registers.
+        ' All records are read in one call of 13 registers each, so 10 records need 130
+        ' registers; ReadWriteData splits a read into frames of at most 93 (USB) or 120.
         If Not ReadWriteData(SmartGen.Common.ModAddr, 3, EventAddr + 2, quantity * numofRec, 0, 10, 90) Then Return False
         i = 0
         addr = 0

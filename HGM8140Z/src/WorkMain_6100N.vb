@@ -554,18 +554,20 @@ Module WorkMain_6100N
         Dim dbgFilePath As String = ""
         Dim fullFilePath As String = ""
         If exceptionFlag Or debugLogFile Then
-            ' The log path is only set when the call will log. Writes append only to a Log.txt
-            ' that already exists, and this routine never creates it. Reading the path may fail
-            ' (the folder cannot be created), which must not stop the caller.
+            ' The log paths are only set when the call will log. Writes append only to a Log.txt
+            ' that already exists, and this routine never creates it; exception messages also go
+            ' to Exception.txt beside it, created when missing. Reading the path may fail (the
+            ' folder cannot be created), which must not stop the caller.
             Try
                 dbgFilePath = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Log.txt"
+                fullFilePath = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData + "\Exception.txt"
             Catch ex As Exception
             End Try
         End If
 
         If exceptionFlag And debugException Then
             Try
-                If FileLen(fullFilePath) > 1024 * 512 Then
+                If File.Exists(fullFilePath) AndAlso FileLen(fullFilePath) > 1024 * 512 Then
                     FileCopy(fullFilePath, fullFilePath & Format(Now, "yyyyMMddHHmmss").ToString & ".txt")
                     File.Create(fullFilePath).Close()
                 End If

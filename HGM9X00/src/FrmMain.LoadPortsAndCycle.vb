@@ -398,6 +398,7 @@ Partial Public Class FrmMain
 
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click, 读取配置RToolStripMenuItem.Click
         Dim tempMonitorStr As String = CurrentMonitorModuleName
+        Dim tempConfigStr As String = InitValue(0)
         ToolStripLabel4.Visible = False
         ToolStripTextBox4.Visible = False
         ToolStripTextBox4.Text = ""
@@ -424,6 +425,7 @@ Partial Public Class FrmMain
                     CurrentContr = New HGM8140Z.HGM8140Z(InitValue(0), True)
                     CurrentContr.LoadTree(TreeView1)
                 Case Else
+                    InitValue(0) = tempConfigStr
                     Dim tempStr As String = Common.Info(ParaSet.info_Text.请选择正确的控制器型号)
                     MsgBox(tempStr, MsgBoxStyle.Information, Common.Info(ParaSet.info_Text.提示))
                     Exit Sub
